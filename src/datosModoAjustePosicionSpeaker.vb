@@ -1,0 +1,5 @@
+Public Class datosModoAjustePosicionSpeaker
+
+    Public Shared nDeSpeakerActual As Integer = 1
+
+End Class
