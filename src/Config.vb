@@ -66,6 +66,12 @@ Public Class Config
     Public Shared rangoDinamicoParaListaDeColoresSPL As Double = default_RangoDinamicoParaListaDeColoresSPL
     Public Shared minimoSplParaBarras As Double = default_MinimoSplParaBarras
     Public Shared maximoSplParaBarras As Double = default_MaximoSplParaBarras
+    ''' <summary>
+    ''' When set, Dialogo_BarraSPL rounds the SPL levels it takes to multiples of
+    ''' multiplodBParaRedondear dB.
+    ''' </summary>
+    Public Shared redondearAMultiploDB As Boolean = False
+    Public Shared multiplodBParaRedondear As Double = 1.0
     Public Shared grilla_3d_encendida As Boolean
     Public Shared frequency_response_grid As Boolean
     Public Shared inverse_sound_field_colors As Boolean
@@ -90,6 +96,7 @@ Public Class Config
     Public Shared humedad As Double = 60
 
     Public Shared lookForUpdates As Boolean = True
+    Public Shared servidorDeActualizaciones As String = ""
     Public Shared memoria_ubicacion_panel As System.Drawing.Point = New System.Drawing.Point  'VIENE DENTRO DEL OBJETO EVENTARG DEL CLICK, ES MOUSE LOCATION
     Public Shared memoria_click_pressed_panel As System.Drawing.Point = New System.Drawing.Point
     Public Shared punto_clickeado As New punto3d
@@ -172,7 +179,7 @@ Public Class Config
             Dim reader As IO.StreamReader
             Dim stream As IO.Stream
             Dim actual_line As String
-            Dim ftpUrl As String = "https://www.updates.example/download/version_win.txt"
+            Dim ftpUrl As String = direccionDeServidor("https://www.updates.example/download/version_win.txt")
             Dim newVersion As String
             Dim request As Net.WebRequest
             request = Net.WebRequest.Create(ftpUrl)
@@ -187,7 +194,7 @@ Public Class Config
                 Dim stream_news As IO.Stream
                 Dim actual_line_news As String
                 Dim news_text As String
-                Dim ftpUrl_news As String = "http://www.updates.example/download/news.txt"
+                Dim ftpUrl_news As String = direccionDeServidor("http://www.updates.example/download/news.txt")
                 Dim request_news As Net.WebRequest
                 request_news = Net.WebRequest.Create(ftpUrl_news)
                 stream_news = request_news.GetResponse().GetResponseStream
@@ -195,12 +202,22 @@ Public Class Config
                 news_text = ""
                 actual_line_news = ""
                 news_text = reader_news.ReadToEnd()
+                bajarUpdate.inicializar(newVersion, news_text, ftpUrl.Remove(ftpUrl.LastIndexOf("/") + 1))
                 bajarUpdate.Visible = True
             End If
         Catch ex As System.Net.WebException
 
         End Try
     End Sub
+    ''' <summary>
+    ''' With servidorDeActualizaciones set, the address keeps its path and goes to that server instead.
+    ''' </summary>
+    Public Shared Function direccionDeServidor(ByVal direccion As String) As String
+        If servidorDeActualizaciones = "" Then
+            Return direccion
+        End If
+        Return servidorDeActualizaciones.TrimEnd("/"c) + New Uri(direccion).PathAndQuery
+    End Function
     Public Shared Sub inhabilitarControles()
         controles_deshabilitados = True
     End Sub
@@ -225,6 +242,7 @@ Public Class Config
         audienciasColoreadas = My.Settings.audienciasColoreadas
         pathDeContractorLogo = My.Settings.pathDeContractorLogo
         lookForUpdates = My.Settings.lookForUpdates
+        servidorDeActualizaciones = My.Settings.servidorDeActualizaciones
         tipoDeZoom = My.Settings.tipoDeZoom
     End Sub
 

@@ -498,7 +498,7 @@ Public Class ControlAudiencia
     ''' </summary>
     Private Sub jH_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles jH.ValueChanged
         If Config.controles_deshabilitados Then Exit Sub
-        Dim h As Double = Convert.ToDouble(jH.Value) * Config.unidad_de_medida
+        Dim h As Double = System.Convert.ToDouble(jH.Value) * Config.unidad_de_medida
 
         Dim alfa As Double = plano.getAlfa()
         Dim l As Double = plano.L

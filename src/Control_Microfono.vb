@@ -1,9 +1,9 @@
 Public Class Control_Microfono
 
-    Private mic As Direct.Microfono 'microfono que controla el usuario
+    Private mic As Microfono 'microfono que controla el usuario
     Private numero_de_id As Integer
     Public panelOculto As Panel 'panel que se muestra solo cuando el .mic es seleccionado
-    Sub setMic(ByVal mic_ As Direct.Microfono)
+    Sub setMic(ByVal mic_ As Microfono)
         mic = mic_
         numero_de_id = mic.numero_propio  'es igual al valor del item que lo propaga (Lista Microfonos) posicion +1
         jSet.Text = numero_de_id
@@ -30,7 +30,7 @@ Public Class Control_Microfono
         Config.controles_deshabilitados = True
         'hasta aqui
         jOn.Checked = mic.isOn
-        Dim image_ As Direct.ImagenAntigua = mic.getImage
+        Dim image_ As ImagenAntigua = mic.getImage
         ' The spinners accept only ±100000000 display units; a position beyond that, after
         ' dividing by unidad_de_medida, makes the Value assignment throw.
         jX.Value = image_.ubicacion.x / Config.unidad_de_medida
@@ -191,7 +191,7 @@ Public Class Control_Microfono
         End If
         ' After the solo change, the project updates which microphones are authorized before the
         ' system recalculates.
-        Direct.acceso.project.autorizacionDeMicrofonos()
+        acceso.project.autorizacionDeMicrofonos()
         variacion_en_sistema()
 
     End Sub
@@ -209,11 +209,11 @@ Public Class Control_Microfono
     End Sub
 
     Sub calculaYMuestraSumaAcustica()
-        Dim project As Direct.Projecto = Direct.acceso.project
+        Dim project As Projecto = acceso.project
         Dim posicion As Integer = mic.numero_propio
         ' The microphone is looked up in the project list by numero_propio, not taken from mic
         ' itself.
-        Dim spl As Double = project.calculaSPLPonderado(project.mic.Item(posicion).image.ubicacion, Config.probeTipoDePonderacion)
+        Dim spl As Double = project.calculaSPLPonderado(project.mic(posicion).image.ubicacion, Config.probeTipoDePonderacion)
         ' Math.Round rounds halves to even: 60.5 becomes 60 and 59.5 becomes 60.
         spl = Math.Round(spl)
         Dim texto As String

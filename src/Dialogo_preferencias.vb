@@ -189,7 +189,7 @@ Public Class Dialogo_preferencias
         If (controles_deshabilitados = True) Then Exit Sub
 
         Dim valor_deseado As Integer
-        valor_deseado = Convert.ToInt32(jTransparencyRatio.Value)
+        valor_deseado = System.Convert.ToInt32(jTransparencyRatio.Value)
         ' Accepted range is 10 to 100, narrower than the control's own limits. Setting Value
         ' raises this handler again with the clamped number, and that second call stores it. For
         ' example, entering 5 sets the value to 10, and the rerun stores 10.

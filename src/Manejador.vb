@@ -1,5 +1,6 @@
 Imports QuickFont
 
+Namespace Manejadores
 ''' <summary>
 ''' Shared registry of the open views to refresh when the project changes. Every array is used from
 ''' index 1 up to its count and slot 0 stays empty, so each holds numero_MAXIMO_ entries.
@@ -333,3 +334,4 @@ Public Class Manejador
     End Sub
 
 End Class
+End Namespace

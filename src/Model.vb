@@ -8,7 +8,7 @@ Public Class Model
     Public Shared CLUSTER_SHDFA2 As Integer = 4
     Public Shared CLUSTER_SHDFA3 As Integer = 5
 
-    Public clf_header As Direct.clf_header_info
+    Public clf_header As clf_header_info
     Dim name As String
     Dim nameOldDDT As String = "old"
     Public marca As String = "Jalmeto Sound Labs"
@@ -36,7 +36,7 @@ Public Class Model
     Sub New(nombre As String)
         name = nombre
         forma = New Wireframe()
-        clf_header = New Direct.clf_header_info
+        clf_header = New clf_header_info
 
         ' Bands live at indices 1 to 31 of frecuencia, with index 0 left at 0. Bounds of 31 give
         ' 32 elements, so index 31 is valid.

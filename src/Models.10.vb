@@ -133,10 +133,10 @@ Partial Public Class Models
 
         With speakerModel(i)
             ' El patron esta normalizado a +12 DB, y las frecuencias altas estan muy atenuadas
-            .reduccion_frecuencia(Constantes.numero_de_frecuencia_iso(8000)) = -2
-            .reduccion_frecuencia(Constantes.numero_de_frecuencia_iso(10000)) = -4
-            .reduccion_frecuencia(Constantes.numero_de_frecuencia_iso(12500)) = -2.5
-            .reduccion_frecuencia(Constantes.numero_de_frecuencia_iso(16000)) = -4
+            .reduccion_frecuencia(Constantes.get_numero_de_frecuencia_iso(8000)) = -2
+            .reduccion_frecuencia(Constantes.get_numero_de_frecuencia_iso(10000)) = -4
+            .reduccion_frecuencia(Constantes.get_numero_de_frecuencia_iso(12500)) = -2.5
+            .reduccion_frecuencia(Constantes.get_numero_de_frecuencia_iso(16000)) = -4
             With .forma
 
                 .numero_de_caras = 8

@@ -317,6 +317,6 @@ Partial Public Class Models
         speakerModel(i).numeroDeListaEnDirect = i
         ' Fixed max level for this entry, since no data file is read for it.
         speakerModel(i).setMaxSpl(130)
-        speakerModel(i).setTipoRadiador(TipoRadiador.FR)
+        speakerModel(i).setTipoRadiador(Model.TIPO_RADIADOR_SPEAKER)
     End Sub
 End Class

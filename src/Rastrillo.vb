@@ -107,7 +107,7 @@ Public Class Rastrillo
     ''' </summary>
     Public Sub enviarDatos(ByVal URLenvio As String)
         System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
-        URL = URLenvio
+        URL = Config.direccionDeServidor(URLenvio)
         ' A call made while a send is still running starts no new request.
         If Not hiloRastrillo.IsBusy Then
             hiloRastrillo.RunWorkerAsync()

@@ -173,7 +173,7 @@ Public Class ReportGenerator
         Dim newHeight As Integer
         Dim bm As Bitmap = datosReporte.imagen(datosReporte.numeroDeImagenPrincipal)
 
-        Dim img As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bm, System.Drawing.Imaging.ImageFormat.Png)
+        Dim img As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bytesDeImagen(bm, System.Drawing.Imaging.ImageFormat.Png))
         img.SetAbsolutePosition(100, 230)
 
         Dim maxWidth As Integer = 400
@@ -189,7 +189,7 @@ Public Class ReportGenerator
     Private Function addLogoJalmeto(ByVal document As Document)
 
         Dim bitmap As Bitmap = System.Drawing.Image.FromHbitmap(My.Resources.dsl_logo_color1.GetHbitmap())
-        Dim logoImage As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bitmap, Imaging.ImageFormat.Png)
+        Dim logoImage As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bytesDeImagen(bitmap, Imaging.ImageFormat.Png))
 
 
         Dim imageHeight As Double = bitmap.Height
@@ -229,7 +229,7 @@ Public Class ReportGenerator
     Private Function addLogoDirect(ByVal document As Document)
 
         Dim bitmap As Bitmap = System.Drawing.Image.FromHbitmap(My.Resources.logoAzulNuevo.GetHbitmap())
-        Dim logoImage As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bitmap, Imaging.ImageFormat.Bmp)
+        Dim logoImage As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bytesDeImagen(bitmap, Imaging.ImageFormat.Bmp))
 
 
         Dim imageHeight As Double = bitmap.Height
@@ -271,7 +271,7 @@ Public Class ReportGenerator
 
 
         Dim bitmap As Bitmap = New Bitmap(datosReporte.logoContractor)
-        Dim logoImage As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bitmap, Imaging.ImageFormat.Bmp)
+        Dim logoImage As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bytesDeImagen(bitmap, Imaging.ImageFormat.Bmp))
 
         ' The box is 100 x 100, as for the Direct logo, and uses the stored logo's pixel size. The
         ' on-screen preview in muestraContractorLogo uses its own 300 x 200 box.
@@ -313,7 +313,7 @@ Public Class ReportGenerator
 
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 20, Font.BOLD, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 20, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
 
 
         ' add a paragraph with alignment set to right
@@ -462,7 +462,7 @@ Public Class ReportGenerator
         '''        HF	500 Watts 8 Ohms
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -493,7 +493,7 @@ Public Class ReportGenerator
         '''        HF	3200 Watts 8 Ohms
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -527,7 +527,7 @@ Public Class ReportGenerator
 
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -566,7 +566,7 @@ Public Class ReportGenerator
     Public Function add_J2_SpecialPowerRatingInfo(ByVal document As Document)
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -600,7 +600,7 @@ Public Class ReportGenerator
         'HF	2 X 4 Ohm, 1600 watts
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -633,7 +633,7 @@ Public Class ReportGenerator
         'HF	4 Ohm, 1600 watts 
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -665,7 +665,7 @@ Public Class ReportGenerator
         'Mid/Hi	8 Ohms, 400 Watts
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -696,7 +696,7 @@ Public Class ReportGenerator
 
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -729,7 +729,7 @@ Public Class ReportGenerator
         'HF	4 Ohm, 1200 watts
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -762,7 +762,7 @@ Public Class ReportGenerator
         'HF	4 x 4 Ohm, 1500 watts each
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
 
@@ -786,7 +786,7 @@ Public Class ReportGenerator
     Private Function addProjectData(ByVal document As Document)
 
         'Información del proyecto.
-        Dim fontNombre As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim fontNombre As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
         Dim p As New Paragraph()
 
@@ -853,10 +853,16 @@ Public Class ReportGenerator
     Private Function nl()
         Return New Paragraph(" ")
     End Function
+    'iTextSharp.text.Image.GetInstance toma los bytes de la imagen codificada en el formato dado.
+    Private Function bytesDeImagen(ByVal imagen As System.Drawing.Image, ByVal formato As Imaging.ImageFormat) As Byte()
+        Dim ms As New MemoryStream()
+        imagen.Save(ms, formato)
+        Return ms.ToArray()
+    End Function
     'Dibuja la leyenda necesaria ?no es esto parte del termino y condiciones de uso?
     Private Function addDisclaimer(ByVal document As Document)
 
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 10, Font.BOLD, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
 
 
 
@@ -878,7 +884,7 @@ Public Class ReportGenerator
 
     Private Function addTitulo(ByVal document As Document)
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 20, Font.BOLD, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 20, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
 
         ' add a paragraph with alignment set to right
         Dim paragraph As New Paragraph()
@@ -904,7 +910,7 @@ Public Class ReportGenerator
         ' follows it.
         Dim paragraph As New Paragraph()
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 16, Font.BOLD, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 16, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
         '########################################################################################3
         ' NUMERO TOTAL DE SPEAKERS POR MODELO
         '########################################################################################3
@@ -922,7 +928,7 @@ Public Class ReportGenerator
         paragraph.Add(p)
         paragraph.Add(nl())
 
-        smallFont = New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        smallFont = New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
         Dim table As New PdfPTable(5)
         Dim maximoNumeroDeModelosSpk As Integer = Models.numero_de_modelos_speaker
@@ -1166,7 +1172,7 @@ Public Class ReportGenerator
         '########################################################################################3
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 16, Font.BOLD, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 16, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
 
         ' add a paragraph with alignment set to right
         Dim p_table_locations As New Paragraph()
@@ -1176,7 +1182,7 @@ Public Class ReportGenerator
 
         p_table_locations.Add(nl())
 
-        smallFont = New Font(Font.FontFamily.HELVETICA, 10, Font.BOLD, BaseColor.BLACK)
+        smallFont = New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
 
 
         Dim s, h, x, y, z, m, r, i As String
@@ -1254,7 +1260,7 @@ Public Class ReportGenerator
         cell.Colspan = 1
         table.AddCell(cell)
 
-        smallFont = New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        smallFont = New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
         '==========================================
         '========   DESPUES DE LAS CABECERAS  =====
         '=========================================
@@ -1339,9 +1345,9 @@ Public Class ReportGenerator
         Dim newHeight As Integer
 
         ' create some fonts
-        Dim smallFont As New Font(Font.FontFamily.HELVETICA, 16, Font.BOLD, BaseColor.BLACK)
+        Dim smallFont As New Font(iTextSharp.text.Font.HELVETICA, 16, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
         ' create some fonts
-        Dim regularFont As New Font(Font.FontFamily.HELVETICA, 10, Font.NORMAL, BaseColor.BLACK)
+        Dim regularFont As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
 
 
         ' add a paragraph with alignment set to right
@@ -1355,7 +1361,7 @@ Public Class ReportGenerator
         pcomentario.Alignment = Element.ALIGN_CENTER
 
         Dim bm = New Bitmap(100, 100)
-        Dim img As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bm, System.Drawing.Imaging.ImageFormat.Bmp)
+        Dim img As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bytesDeImagen(bm, System.Drawing.Imaging.ImageFormat.Bmp))
 
 
         'Añadir imagenes
@@ -1376,7 +1382,7 @@ Public Class ReportGenerator
                 document.Add(paragraph)
 
 
-                img = iTextSharp.text.Image.GetInstance(datosReporte.imagen(i), System.Drawing.Imaging.ImageFormat.Bmp)
+                img = iTextSharp.text.Image.GetInstance(bytesDeImagen(datosReporte.imagen(i), System.Drawing.Imaging.ImageFormat.Bmp))
 
 
                 img.SetAbsolutePosition(100, 460)
@@ -1419,7 +1425,7 @@ Public Class ReportGenerator
                     i += 1
                 End If
 
-                img = iTextSharp.text.Image.GetInstance(datosReporte.imagen(i), System.Drawing.Imaging.ImageFormat.Bmp)
+                img = iTextSharp.text.Image.GetInstance(bytesDeImagen(datosReporte.imagen(i), System.Drawing.Imaging.ImageFormat.Bmp))
 
                 img.SetAbsolutePosition(100, 105)
                 maxWidth = 400

@@ -91,6 +91,13 @@ Public Class SoundField2d_planview
         destruye_plan2d(numero_de_identificacion)
     End Sub
 
+    ''' <summary>
+    ''' Hooked to the FormClosed of the window that holds the view.
+    ''' </summary>
+    Sub TheFormIsClosing(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        destruccion()
+    End Sub
+
     Private Function calcula_spl_en(ByVal p1 As punto3d, ByVal f1 As Double)
 
         ' p1 is reused by the caller for every cell, and the speaker call receives this separate

@@ -410,7 +410,7 @@ Partial Public Class SoundField_Open_Gl
             indicadorParaSplDirecto = "SPL is dB A"
         End If
         If Me.getModoDeTrabajo() = Me.MODO_NORMAL Then
-            Me.datosParaTextoEnLote.tragateTextoYPunto(indicadorParaSplDirecto, New Point(20, 20))
+            datosParaTextoEnLote.tragateTextoYPunto(indicadorParaSplDirecto, New Point(20, 20))
         End If
         Me.ancho_de_banda = valor_backup
         Me.fase_activada = f_backup

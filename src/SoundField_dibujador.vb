@@ -981,7 +981,7 @@ Public Class SoundField_dibujador
     End Sub
 
 
-    Private Sub mouse_arrastrando(ByVal e As MouseEventArgs)
+    Private Sub mouse_arrastrando(ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim num_de_pasos As Integer
         Dim ima As ImagenAntigua
         Dim pp As punto3d
@@ -1044,7 +1044,7 @@ Public Class SoundField_dibujador
         Me.Invalidate()
     End Sub
 
-    Private Sub mouse_moviendo_sin_clic(ByVal e As MouseEventArgs)
+    Private Sub mouse_moviendo_sin_clic(ByVal e As System.Windows.Forms.MouseEventArgs)
     End Sub
 
     Private Sub mouse_move()

@@ -239,7 +239,7 @@ Partial Public Class UTILITARIO
 
         Dim my_pen As Pen = New Pen(Color.Red, 1)
 
-        b_width = Convert.ToInt32(NumericUpDown1.Value)
+        b_width = System.Convert.ToInt32(NumericUpDown1.Value)
 
         ' Each colour index gets one pixel column at x = i. Column 0 stays gray, and indexes wider
         ' than the picture box fall outside the bitmap.
@@ -266,7 +266,7 @@ Partial Public Class UTILITARIO
 
         Dim my_pen As Pen = New Pen(Color.Red, 1)
 
-        b_width = Convert.ToInt32(NumericUpDown1.Value)
+        b_width = System.Convert.ToInt32(NumericUpDown1.Value)
 
         ' Draws only as many colours as NumericUpDown1 asks for. Indexes at or above
         ' numeroDeColorMaximo are skipped, so the rest of the box stays gray.
@@ -293,7 +293,7 @@ Partial Public Class UTILITARIO
 
         Dim my_pen As Pen = New Pen(Color.Red, 1)
 
-        b_width = Convert.ToInt32(NumericUpDown1.Value)
+        b_width = System.Convert.ToInt32(NumericUpDown1.Value)
 
         ' Draws the color_spl scale up to numeroDeColorMaximo2.
         For i As Integer = 1 To numeroDeColorMaximo2
@@ -318,7 +318,7 @@ Partial Public Class UTILITARIO
 
         Dim my_pen As Pen = New Pen(Color.Red, 1)
 
-        b_width = Convert.ToInt32(NumericUpDown1.Value)
+        b_width = System.Convert.ToInt32(NumericUpDown1.Value)
 
         ' Same preview as NumericUpDown2, but with the color_spl2 scale.
         For i As Integer = 1 To numeroDeColorMaximo2

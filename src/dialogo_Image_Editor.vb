@@ -8,7 +8,7 @@ Public Class dialogo_Image_Editor
         If controles_deshabilitados Then Return
         ' The control shows display units, while the texture stores the value multiplied by
         ' unidad_de_medida.
-        textura.ubicacion.x = Convert.ToDouble(jX.Value) * unidad_de_medida
+        textura.ubicacion.x = System.Convert.ToDouble(jX.Value) * unidad_de_medida
         textura.actualizarPuntos()
         variacionEnElSistema()
     End Sub
@@ -40,7 +40,7 @@ Public Class dialogo_Image_Editor
     End Sub
     Private Sub jY_ValueChanged(sender As Object, e As EventArgs) Handles jY.ValueChanged
         If controles_deshabilitados Then Return
-        textura.ubicacion.y = Convert.ToDouble(jY.Value) * unidad_de_medida
+        textura.ubicacion.y = System.Convert.ToDouble(jY.Value) * unidad_de_medida
         textura.actualizarPuntos()
         variacionEnElSistema()
 
@@ -60,7 +60,7 @@ Public Class dialogo_Image_Editor
 
     Private Sub jRotacion_ValueChanged(sender As Object, e As EventArgs) Handles jRotacion.ValueChanged
         If controles_deshabilitados Then Return
-        textura.rotacion = Convert.ToDouble(jRotacion.Value)
+        textura.rotacion = System.Convert.ToDouble(jRotacion.Value)
         textura.actualizarPuntos()
         variacionEnElSistema()
 
@@ -125,8 +125,8 @@ Public Class dialogo_Image_Editor
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
 
-        Dim medida_actual As Double = Convert.ToDouble(NumericUpDown1.Value) * unidad_de_medida
-        Dim medida_requerida As Double = Convert.ToDouble(NumericUpDown2.Value) * unidad_de_medida
+        Dim medida_actual As Double = System.Convert.ToDouble(NumericUpDown1.Value) * unidad_de_medida
+        Dim medida_requerida As Double = System.Convert.ToDouble(NumericUpDown2.Value) * unidad_de_medida
         ' Only ancho is rescaled. For example, ancho 10 with a measured distance of 2 and a
         ' required distance of 4 gives 20.
         Dim nuevoAncho As Double = textura.ancho * medida_requerida / medida_actual
@@ -181,7 +181,7 @@ Public Class dialogo_Image_Editor
 
     Private Sub jTransparencyRatio_ValueChanged(sender As Object, e As EventArgs) Handles jTransparencyRatio.ValueChanged
         If controles_deshabilitados Then Return
-        Dim valor As Integer = Convert.ToInt32(jTransparencyRatio.Value)
+        Dim valor As Integer = System.Convert.ToInt32(jTransparencyRatio.Value)
         ' The range is held to 10..100. Setting Value raises this handler again, which then stores
         ' the clamped value, so Return keeps an out-of-range value from ever being stored.
         If valor < 10 Then

@@ -563,7 +563,7 @@ Partial Public Class direct
             contenedor_opengl1.botonReport.Visible = False
 
             plano.Visible = True
-            AddHandler plano.FormClosed, AddressOf contenedor_opengl1.soundfield.form_closed
+            AddHandler plano.FormClosed, AddressOf contenedor_opengl1.soundfield.destruccion
             Config.controles_deshabilitados = False
             contenedor_opengl1.barra.PintaBarraSpl()
             plano.Owner = Me
@@ -581,7 +581,7 @@ Partial Public Class direct
         contenedor_dibujador1.Dock = DockStyle.Fill
 
         plano.Visible = True
-        AddHandler plano.FormClosed, AddressOf contenedor_dibujador1.lienzo.form_closed
+        AddHandler plano.FormClosed, AddressOf contenedor_dibujador1.lienzo.destruccion
         plano.TopMost = True
         Config.controles_deshabilitados = False
     End Sub
@@ -653,6 +653,9 @@ Partial Public Class direct
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         añadeUnaAudiencia()
+    End Sub
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        añadeUnSpeaker()
     End Sub
     Private Sub cambioUnidadDeMedida()
         If Config.unidad_de_medida = Config.METRO Then

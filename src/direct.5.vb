@@ -41,6 +41,10 @@ Partial Public Class direct
         variacion_en_sistema()
     End Sub
 
+    Private Sub variacion_en_sistema(Optional ByVal seDebeGuardarUndo As Boolean = True)
+        Manejador.variacion_en_sistema(seDebeGuardarUndo)
+    End Sub
+
     Public Sub New()
 
         ' Required for Windows Form Designer support
@@ -660,6 +664,7 @@ End Class
 
 
 
+Namespace Drivers
 ''' <summary>
 ''' Saves a driver model in a fixed binary layout that LoadDriverModel reads back field by field in
 ''' the same order. The layout is an 8-character signature, a length-prefixed name, the max SPL, 31
@@ -789,6 +794,7 @@ Public Class DriverModelBinaryWriter
 
     End Function
 End Class
+End Namespace
 
 
 Public Class formaPrediseñada

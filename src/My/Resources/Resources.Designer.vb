@@ -2231,5 +2231,32 @@ Namespace My.Resources
                 Return ResourceManager.GetString("xd96", resourceCulture)
             End Get
         End Property
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property J5Caleb_danleyskp() As String
+            Get
+                Return ResourceManager.GetString("J5Caleb_danleyskp", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property j8_byJason18Oct_2023() As String
+            Get
+                Return ResourceManager.GetString("j8_byJason18Oct_2023", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property solralix_logo_color1() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("solralix_logo_color1", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace
