@@ -266,13 +266,32 @@ Public Class Manejador
 
     End Sub
 
+    ''' <summary>
+    ''' Saves a copy of the project as the newest state. With all numeroMaximoDeUndo slots used,
+    ''' every state moves down one slot and the oldest is lost.
+    ''' </summary>
     Shared Sub guardaUndo()
-
+        If numeroDeUndo = numeroMaximoDeUndo Then
+            For i = 1 To numeroMaximoDeUndo - 1
+                undo(i).AutoCopiaProject_undo_corrimiento(undo(i + 1))
+            Next
+        Else
+            numeroDeUndo += 1
+        End If
+        undo(numeroDeUndo).AutoCopiaProject(project)
+        horaDeUltimoUndoGuardado = DateTime.Now
     End Sub
 
+    ''' <summary>
+    ''' The newest saved state is the project as it stands, so undo goes back to the one before it
+    ''' and drops the newest; the next change is saved in its place.
+    ''' </summary>
     Shared Sub llamadaAUndo()
-
-
+        If numeroDeUndo < 2 Then Exit Sub
+        numeroDeUndo -= 1
+        project.autoCopiaProject_Undo(undo(numeroDeUndo))
+        Controles.actualiza_controles()
+        variacion_en_sistema(False)
     End Sub
 
     ''' <summary>
