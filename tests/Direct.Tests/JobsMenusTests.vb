@@ -3,30 +3,6 @@ Imports System.IO
 ''' <summary>The Tools, Config and export jobs, each opened from the main window's menus.</summary>
 Public Class JobsMenusTests
 
-    Private Shared Function buscar(Of T As Control)(ByVal dentro As Control, ByVal nombre As String) As T
-        Return CType(dentro.Controls.Find(nombre, True)(0), T)
-    End Function
-
-    ''' <summary>Answers the next file dialog with the given file, as the user types it and clicks Open or Save.</summary>
-    Private Shared Sub eligeArchivo(ByVal ruta As String)
-        Dim reloj As New Timer With {.Interval = 300}
-        AddHandler reloj.Tick, Sub()
-                                   For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If ventana.Modal Then
-                                           reloj.Stop()
-                                           ventana.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
-                                           ventana.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-    End Sub
-
-    Private Shared Function splEnMic(ByVal p As Projecto) As Double
-        p.autorizacionDeCajas()
-        Return p.calculaSPLPonderado(p.mic(1).image.ubicacion, 0)
-    End Function
-
     <Fact>
     Public Sub WireframeEditorMovesTheDrawing()
         Dim p As Projecto = proyectoNuevo()

@@ -16,11 +16,6 @@ Public Class JobsSpeakersAndUnitsTests
         Return project
     End Function
 
-    Private Shared Function splEnMic(ByVal project As Projecto) As Double
-        project.autorizacionDeCajas()
-        Return project.calculaSPLPonderado(project.mic(1).image.ubicacion, Config.probeTipoDePonderacion)
-    End Function
-
     <Fact>
     Public Sub NewMicButtonAddsAMicWithItsRowInTheMicsTab()
         Dim ventana As Global.Direct.direct = ventanaPrincipal()

@@ -148,28 +148,13 @@ Public Class JobsVista3dTests
     Public Sub ImgSavesTheViewAsABitmap()
         Dim c As Contenedor_opengl2 = Vista()
         Dim ruta As String = Path.Combine(Path.GetTempPath(), "vista3d_" & Guid.NewGuid.ToString("N") & ".bmp")
-        Dim reloj As New Timer With {.Interval = 300}
-        AddHandler reloj.Tick, Sub()
-                                   For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If ventana.Modal Then
-                                           reloj.Stop()
-                                           Dim nombre As ComboBox = Hijos(Of ComboBox)(ventana).First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown AndAlso x.Visible)
-                                           nombre.Text = ruta
-                                           Hijos(Of Button)(ventana).First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
+        eligeArchivo(ruta)
         c.Button2.PerformClick()
         Using imagen As New Bitmap(ruta)
             Assert.Equal(c.barra.Width + c.soundfield.Width, imagen.Width)
         End Using
         File.Delete(ruta)
     End Sub
-
-    Private Shared Function Hijos(Of T As Control)(ByVal padre As Control) As IEnumerable(Of T)
-        Return padre.Controls.OfType(Of T).Concat(padre.Controls.Cast(Of Control).SelectMany(Function(h) Hijos(Of T)(h)))
-    End Function
 
     <Fact>
     Public Sub MeasureDistanceShowsTheDistanceBetweenTwoClickedPoints()

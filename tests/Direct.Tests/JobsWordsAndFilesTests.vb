@@ -20,25 +20,6 @@ Public Class JobsWordsAndFilesTests
         b.PerformClick()
     End Sub
 
-    ''' <summary>
-    ''' Until disposed, answers every modal window the next calls show: clicks its button with the
-    ''' given text, or closes it. Keeps the titles of the windows it answered.
-    ''' </summary>
-    Private Shared Function contesta(ByVal respuesta As String, ByVal titulos As List(Of String)) As Timer
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If ventana.Modal Then
-                                           titulos.Add(ventana.Text & ": " & String.Join(" ", ventana.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                           Dim boton As Button = ventana.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = respuesta)
-                                           If boton IsNot Nothing Then boton.PerformClick() Else ventana.Close()
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Return reloj
-    End Function
-
     Private Shared Function guardado(ByVal f As direct) As String
         Dim ruta As String = Path.GetTempFileName()
         f.GuardaProyectoDirect_FileOk(New SaveFileDialog With {.FileName = ruta}, New CancelEventArgs)

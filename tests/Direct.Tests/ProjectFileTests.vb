@@ -24,11 +24,6 @@ Public Class ProjectFileTests
         p.dibujo.mesh.tr(1).r = 120
     End Sub
 
-    Private Function splEnMic(ByVal p As Projecto) As Double
-        p.autorizacionDeCajas()
-        Return p.calculaSPLPonderado(p.mic(1).image.ubicacion, 0)
-    End Function
-
     <Fact>
     Public Sub SaveThenOpenGivesSameTextAndSplAtMic()
         Dim f As direct = ventanaPrincipal()
@@ -77,8 +72,9 @@ Public Class ProjectFileTests
         File.WriteAllText(ruta, "Direct 099" & vbCrLf & "0" & vbCrLf)
 
         Dim lector As New StreamReader(ruta)
-        cierraElMensajeQueAparezca()
-        f.abreProyectoDirect_DecideVersion(lector.ReadLine, lector, ruta)
+        Using contestador As Timer = contesta("OK", New List(Of String))
+            f.abreProyectoDirect_DecideVersion(lector.ReadLine, lector, ruta)
+        End Using
         lector.Close()
 
         f.guardaVARIABLE_proyecto_MAIN()
@@ -136,20 +132,6 @@ Public Class ProjectFileTests
         Assert.Equal(0, f.project.dibujo.numero_de_lineas)
         Assert.Equal("", f.ruta_proyecto_guardado)
         Assert.False(f.proyecto_guardado_boolean)
-    End Sub
-
-    ''' <summary>Closes the modal message the next call shows, so the test does not wait on it.</summary>
-    Private Sub cierraElMensajeQueAparezca()
-        Dim reloj As New Timer With {.Interval = 300}
-        AddHandler reloj.Tick, Sub()
-                                   For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If ventana.Modal Then
-                                           reloj.Stop()
-                                           ventana.Close()
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
     End Sub
 
 End Class

@@ -1,19 +1,7 @@
 Imports System.Linq
-Imports System.Reflection
 Imports System.Windows.Forms
 
 Public Class SpeakerControlTests
-
-    ''' <summary>
-    ''' The main window's project with its rows, cleared as a new project starts.
-    ''' </summary>
-    Private Shared Function proyectoConControles() As Projecto
-        Return proyectoNuevo()
-    End Function
-
-    Private Shared Function buscar(Of T As Control)(ByVal dentro As Control, ByVal nombre As String) As T
-        Return CType(dentro.Controls.Find(nombre, True)(0), T)
-    End Function
 
     <Fact>
     Public Sub NewSpeakerFromMainWindowPlacesItsRowAndItsXMovesTheSpeakerAndTheSplAtAMic()
@@ -36,7 +24,7 @@ Public Class SpeakerControlTests
 
     <Fact>
     Public Sub GlobalCrossoverReachesEverySpeakerThatUsesIt()
-        Dim project As Projecto = proyectoConControles()
+        Dim project As Projecto = proyectoNuevo()
         Dim ganancia1k(project.numeroDeSpeakers) As Double
         For i = 1 To project.numeroDeSpeakers
             project.speaker(i).calcula_constantes_para_generador(False)
@@ -58,7 +46,7 @@ Public Class SpeakerControlTests
 
     <Fact>
     Public Sub DoToSelectedMovesOnlyTheSelectedSpeakers()
-        Dim project As Projecto = proyectoConControles()
+        Dim project As Projecto = proyectoNuevo()
         project.speaker(2).setSelected(True)
         ventanaPrincipal().DoToSelectedToolStripMenuItem.PerformClick()
         Dim dialogo As Dialogo_doToSelected = formas.Dialogo_doToSelected
@@ -73,7 +61,7 @@ Public Class SpeakerControlTests
 
     <Fact>
     Public Sub LinksListEachModelOfTheSpeakersThatAreOnOnce()
-        Dim project As Projecto = proyectoConControles()
+        Dim project As Projecto = proyectoNuevo()
         project.speaker(1).setOn(True)
         project.speaker(2).setOn(True)
         project.speaker(3).setOn(True)
@@ -88,7 +76,7 @@ Public Class SpeakerControlTests
 
     <Fact>
     Public Sub ValueTypedWhileControlsAreDisabledWritesNothing()
-        Dim project As Projecto = proyectoConControles()
+        Dim project As Projecto = proyectoNuevo()
         Config.controles_deshabilitados = True
 
         buscar(Of NumericUpDown)(Controles.c_speaker(1).panelubicacion, "jX").Value = 7

@@ -50,7 +50,7 @@ Public Class UpdateAndFormsTests
             f.Close()
         Finally
             s.detener()
-            Config.servidorDeActualizaciones = ""
+            Config.servidorDeActualizaciones = Global.Direct.My.Settings.servidorDeActualizaciones
         End Try
     End Sub
 
@@ -62,7 +62,7 @@ Public Class UpdateAndFormsTests
             Assert.Empty(abiertos(Of bajarUpdate)())
         Finally
             s.detener()
-            Config.servidorDeActualizaciones = ""
+            Config.servidorDeActualizaciones = Global.Direct.My.Settings.servidorDeActualizaciones
         End Try
     End Sub
 
@@ -80,7 +80,7 @@ Public Class UpdateAndFormsTests
             Assert.Matches("^key=[^&]+&date=[^&]+&user=" & Text.RegularExpressions.Regex.Escape(Environment.UserName) & "&os=.+ " & Text.RegularExpressions.Regex.Escape(Config.version) & "$", reporte)
         Finally
             s.detener()
-            Config.servidorDeActualizaciones = ""
+            Config.servidorDeActualizaciones = Global.Direct.My.Settings.servidorDeActualizaciones
         End Try
     End Sub
 End Class
