@@ -342,6 +342,8 @@ Public Class Controles
     ''' </summary>
     Public Shared Sub adaptarse_a_project(ByVal project_ As Projecto)
         project = project_
+        Dim controles_deshabilitados_memoria As Boolean = Config.controles_deshabilitados
+        Config.controles_deshabilitados = True
         If memoria_de_numero_de_speakers < project.numeroDeSpeakers Then 'añaden más, gracias a que el project ha cambiado
             ' New controls are only bound to their items here and are not refreshed. Refreshing is
             ' left to a later actualiza_controles call.
@@ -392,6 +394,7 @@ Public Class Controles
                 c_audiencia(a).panel_de_dimensiones.Parent = c_audiencia(a).panelOculto
             Next
         End If
+        Config.controles_deshabilitados = controles_deshabilitados_memoria
     End Sub
     Public Shared Sub inicializa_controles_mics()
         Dim controles_deshabilitados_memoria As Boolean = Config.controles_deshabilitados

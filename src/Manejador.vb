@@ -85,7 +85,8 @@ Public Class Manejador
 
     ''' <summary>
     ''' Fills undo slots 1 to numeroMaximoDeUndo, each with fresh speakers and planes for its own
-    ''' counts, then sets the count of saved states to zero.
+    ''' counts, then sets the count of saved states to zero. Once the program has started, the
+    ''' project as it stands is saved as the first state, so that the next change can be undone.
     ''' </summary>
     Shared Sub resetUndo()
         Dim i, j As Integer
@@ -99,6 +100,7 @@ Public Class Manejador
             Next
         Next
         numeroDeUndo = 0
+        If Config.elProgramaRealmentePartio Then guardaUndo()
     End Sub
 
     ''' <summary>
@@ -310,13 +312,14 @@ Public Class Manejador
     End Sub
 
     ''' <summary>
-    ''' index must be in 1 to the current count. Later entries move down one slot and the count
-    ''' drops by one; the old last slot still holds its reference.
+    ''' index must be in 1 to the current count. Later entries move down one slot, taking it as their
+    ''' number, and the count drops by one; the old last slot still holds its reference.
     ''' </summary>
     Shared Sub destruye_plan2d(ByVal index As Integer)
         Dim i As Integer
         For i = index To Manejador.numero_de_soundField2d_plan - 1
             soundField2d_plan(i) = soundField2d_plan(i + 1)
+            soundField2d_plan(i).set_numero_de_identificacion(i)
         Next
         numero_de_soundField2d_plan -= 1
 
@@ -329,6 +332,7 @@ Public Class Manejador
         Dim i As Integer
         For i = index To Manejador.numero_de_soundField_opengl - 1
             soundField_opengl(i) = soundField_opengl(i + 1)
+            soundField_opengl(i).set_numero_de_identificacion(i)
         Next
 
         numero_de_soundField_opengl -= 1
@@ -345,6 +349,7 @@ Public Class Manejador
 
             'asigno a las variables de la clase el valor de la variable siguente hasta que llegue a la última que es igual a uno menos que el número total
             respuesta(i) = respuesta(i + 1)
+            respuesta(i).set_numero_de_identificacion(i)
 
         Next
         numero_de_respuesta -= 1

@@ -1623,6 +1623,7 @@ Public Class ReportGenerator
         Config.setContractorLogoPath("")
         Config.guardarPreferencias()
         datosReporte.logoContractor = Nothing
+        datosReporte.existeLogoContractor = False
         ' With the path already empty this call returns without drawing, so the next line clears
         ' the preview.
         muestraContractorLogo()

@@ -384,9 +384,6 @@ Partial Public Class SoundField_Open_Gl
         Dim p_w3d_de_m As New punto3d
         Dim p_w3d_de_s As New punto3d
         Dim p_paraTexto2d As Point = New Point()
-        ' Text is queued here and drawn later in one batch, so every label from the previous frame
-        ' must be cleared first.
-        datosParaTextoEnLote.reset()
         For i As Integer = 1 To project.numeroDePlanos
             If project.plano(i).autorizado Then
                 project.plano(i).actualizar_puntos()
@@ -430,6 +427,7 @@ Partial Public Class SoundField_Open_Gl
         Dim separacion_porcentual_x As Integer = 5
         Dim separacion_porcentual_y As Integer = 5
         project.autorizacionDeCajas()
+        project.autorizacionDeMicrofonos()
         For i As Integer = 1 To project.numeroDeSpeakers
             If project.speaker(i).autorizado Then
                 project.speaker(i).calcula_constantes_para_generador(Me.fase_activada)

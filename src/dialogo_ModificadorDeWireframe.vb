@@ -154,6 +154,9 @@ Public Class dialogo_ModificadorDeWireframe
             project.dibujo.linea(i).p2.x = dibujoMemoria.linea(i).p2.x
             project.dibujo.linea(i).p2.y = dibujoMemoria.linea(i).p2.y
             project.dibujo.linea(i).p2.z = dibujoMemoria.linea(i).p2.z
+            ' The preview moved the local ends too, from the same snapshot.
+            project.dibujo.linea(i).vertice1.setPoint3d(dibujoMemoria.linea(i).p1)
+            project.dibujo.linea(i).vertice2.setPoint3d(dibujoMemoria.linea(i).p2)
         Next i
         For i As Integer = 1 To project.dibujo.mesh.numeroDeTriangulos
             For j As Integer = 1 To 3

@@ -610,6 +610,8 @@ Partial Public Class direct
         ProyectoTemporal1 = proyectoEnTexto.ToString
         guardaVARIABLE_proyecto_MAIN()
         ProyectoTemporal2 = proyectoEnTexto.ToString
+        proyectoEnTexto.Length = 0
+        proyectoEnTexto.Append(ProyectoTemporal1)
 
         If proyecto_guardado_boolean Then
             If ProyectoTemporal1.Equals(ProyectoTemporal2) Then Exit Sub

@@ -71,6 +71,7 @@ Public Class visor_de_respuesta_de_frecuencia
 
 
         Dim UnaLinea As Pen = New Pen(Color.Black, 2)
+        project.autorizacionDeCajas()
         For i = 1 To project.numeroDeMics
 
             If project.mic(i).estado = True Then
@@ -87,7 +88,7 @@ Public Class visor_de_respuesta_de_frecuencia
                     UnaLinea.Color = Color.FromArgb(project.mic(i).colorR, project.mic(i).colorG, project.mic(i).colorB)
                     With project
                         For s = 1 To .numeroDeSpeakers
-                            If .speaker(s).estado Then
+                            If .speaker(s).autorizado Then
 
                                 .speaker(s).calcula_spl_3d_lento(punto_a_evaluar, ordenada_Canvas)
 
@@ -286,7 +287,7 @@ Public Class visor_de_respuesta_de_frecuencia
         Dim acumulador_imag As Double = 0
 
         For s = 1 To project.numeroDeSpeakers
-            If project.speaker(s).estado Then
+            If project.speaker(s).autorizado Then
                 project.speaker(s).calcula_spl_3d_lento(punto_a_evaluar, frecuencia)
 
                 acumulador_real += project.speaker(s).amplitud * Math.Cos(project.speaker(s).angulo_de_fase)
@@ -307,6 +308,7 @@ Public Class visor_de_respuesta_de_frecuencia
         label_frecuencia.Text = "F : " & Math.Round(vision.get_frecuencia_inmediata) & " Hz"
 
         ' Updates mics 1 to 10 whatever numeroDeMics is. Inactive mics keep their previous text.
+        project.autorizacionDeCajas()
         For i As Integer = 1 To 10
             If project.mic(i).estado Then
                 labels(i).Text = Math.Round(genera_nivel_inmediato_en_mic(i))

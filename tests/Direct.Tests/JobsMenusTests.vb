@@ -9,6 +9,13 @@ Public Class JobsMenusTests
         p.dibujo.añade_linea(1, 0, 0, 5, 0, 0, "Walls")
         p.dibujo.actualizarPuntos()
 
+        ' Cancel puts the drawing back where it was, also for the next redraw of its points.
+        ventanaPrincipal().WireframeEditorToolStripMenuItem.PerformClick()
+        buscar(Of NumericUpDown)(formas.dialogo_ModificadorDeWireframe, "jXdelta").Value = 3
+        buscar(Of Button)(formas.dialogo_ModificadorDeWireframe, "Button2").PerformClick()
+        p.dibujo.actualizarPuntos()
+        Assert.Equal(1.0, CDbl(p.dibujo.linea(1).p1.x), 6)
+
         ventanaPrincipal().WireframeEditorToolStripMenuItem.PerformClick()
         buscar(Of NumericUpDown)(formas.dialogo_ModificadorDeWireframe, "jXdelta").Value = 2
         buscar(Of Button)(formas.dialogo_ModificadorDeWireframe, "Button1").PerformClick()

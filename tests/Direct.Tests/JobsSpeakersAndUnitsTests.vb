@@ -141,9 +141,14 @@ Public Class JobsSpeakersAndUnitsTests
         Assert.True(project.speaker(project.numeroDeSpeakers).isOn)
         Assert.True(Controles.c_speaker(project.numeroDeSpeakers).jOn.Checked)
 
+        splEnMic(project)
+        ventana.CheckBox1.Checked = True
         ventana.AllSpeakersOffToolStripMenuItem.PerformClick()
+        Dim enMic As String = Controles.c_mic(1).TextBox1.Text
+        ventana.CheckBox1.Checked = False
         Assert.False(project.speaker(1).isOn)
         Assert.False(Controles.c_speaker(1).jOn.Checked)
+        Assert.Equal("-", enMic)
     End Sub
 
     <Fact>
@@ -217,13 +222,17 @@ Public Class JobsSpeakersAndUnitsTests
     Public Sub UndoOfTheEditMenuTakesBackTheLastChange()
         Dim ventana As Global.Direct.direct = ventanaPrincipal()
         Dim project As Projecto = nuevo()
-        Controles.c_speaker(1).jGain.Value = 3
-        Controles.c_speaker(1).jGain.Value = 5
+        ' A speaker added with the Speakers tab's New button starts the history again.
+        ventana.Button4.PerformClick()
+        Dim n As Integer = project.numeroDeSpeakers
+        Controles.c_speaker(n).jGain.Value = 3
+        Controles.c_speaker(n).jGain.Value = 5
 
         ventana.UndoToolStripMenuItem.PerformClick()
-
-        Assert.Equal(3.0, CDbl(project.speaker(1).getGain))
-        Assert.Equal(3D, Controles.c_speaker(1).jGain.Value)
+        Assert.Equal(3.0, CDbl(project.speaker(n).getGain))
+        Assert.Equal(3D, Controles.c_speaker(n).jGain.Value)
+        ventana.UndoToolStripMenuItem.PerformClick()
+        Assert.Equal(0.0, CDbl(project.speaker(n).getGain))
     End Sub
 
     <Fact>

@@ -260,14 +260,21 @@ Public Class JobsVista3dTests
     <Fact>
     Public Sub ProbesWriteTheLevelsAtMicsAndAudiences()
         Dim c As Contenedor_opengl2 = Vista()
-        ventanaPrincipal().project.mic(1).setOn(True)
-        Dim mic As punto3d = ventanaPrincipal().project.mic(1).image.ubicacion
-        Dim antes As Color = Pixel(c, Punto(mic.x, mic.y, mic.z))
+        Dim p As Projecto = ventanaPrincipal().project
+        p.mic(1).setOn(True)
+        p.mic(1).image.setUbicacion_X(p.plano(1).getPuntoCentral.x - 8)
+        Dim mic As Point = c.soundfield.puntoEquivalente2dEnPantalla(p.mic(1).image.ubicacion)
+        Dim audiencia As Point = c.soundfield.puntoEquivalente2dEnPantalla(p.plano(1).getPuntoCentral)
+        ' Each label is written on a box that starts 4 pixels left of its text: the text of a mic 5 pixels
+        ' right of and below the mic, that of an audience at its centre.
+        Dim cajas As Func(Of Color()) = Function() Leer(c, mic.X + 2, mic.Y + 6, 2, 4).Concat(Leer(c, audiencia.X - 3, audiencia.Y + 1, 2, 4)).ToArray()
+        Dim antes As Color() = cajas()
         c.ProbeOnMicsToogleToolStripMenuItem.PerformClick()
         c.ProbeOnAudiencesToggleToolStripMenuItem.PerformClick()
-        Dim despues As Color = Pixel(c, Punto(mic.x, mic.y, mic.z))
+        Dim despues As Color() = cajas()
         c.ProbeOnMicsToogleToolStripMenuItem.PerformClick()
         c.ProbeOnAudiencesToggleToolStripMenuItem.PerformClick()
+        Assert.All(despues, Sub(px) Assert.Equal(Config.coloresUI.backColorDeTextoEnPantalla3d.ToArgb, px.ToArgb))
         Assert.NotEqual(antes, despues)
     End Sub
 

@@ -227,9 +227,11 @@ Public Class JobsWordsAndFilesTests
         Dim preguntas As New List(Of String)
         Using contestador As Timer = contesta("Cancel", preguntas)
             f.Close()
+            f.Close()
         End Using
         RemoveHandler f.FormClosing, guarda
-        Assert.Equal("Direct: Yes No Cancel", preguntas.Single())
+        ' The second close asks again: the change is still not saved.
+        Assert.Equal({"Direct: Yes No Cancel", "Direct: Yes No Cancel"}, preguntas)
         Assert.True(cancelado)
         Assert.False(f.IsDisposed)
     End Sub

@@ -56,12 +56,17 @@ Public Class OpenGlTests
     End Sub
 
     <Fact>
-    Public Sub CerrarUnaVentana3dLaQuitaDeLasVistasDelManejador()
+    Public Sub CerrarVentanas3dFueraDeOrdenDejaLasDemasEnElManejador()
         ventanaPrincipal()
         Dim antes As Integer = Manejadores.Manejador.numero_de_soundField_opengl
-        Dim contenedor As Contenedor_opengl2 = Nueva3d()
-        Assert.Equal(antes + 1, Manejadores.Manejador.numero_de_soundField_opengl)
-        contenedor.ParentForm.Close()
+        Dim ventanas() As Contenedor_opengl2 = {Nueva3d(), Nueva3d(), Nueva3d()}
+        Assert.Equal(antes + 3, Manejadores.Manejador.numero_de_soundField_opengl)
+        ventanas(0).ParentForm.Close()
+        ventanas(1).ParentForm.Close()
+        Dim abiertas = Manejadores.Manejador.soundField_opengl.Skip(1).Take(Manejadores.Manejador.numero_de_soundField_opengl).ToList()
+        ventanas(2).ParentForm.Close()
+        Assert.Equal(antes + 1, abiertas.Count)
+        Assert.Contains(ventanas(2).soundfield, abiertas)
         Assert.Equal(antes, Manejadores.Manejador.numero_de_soundField_opengl)
     End Sub
 

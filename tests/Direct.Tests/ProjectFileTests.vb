@@ -124,10 +124,18 @@ Public Class ProjectFileTests
     Public Sub NewClearsTheProject()
         Dim f As direct = ventanaPrincipal()
         llenaProyecto(f.project)
-        f.GuardaProyectoDirect_FileOk(New SaveFileDialog With {.FileName = Path.GetTempFileName()}, New CancelEventArgs)
+        ' An open project with fewer speakers and audiences than a new one: New adds their rows.
+        f.project.numeroDeSpeakers = 3
+        f.project.numeroDePlanos = 2
+        Dim ruta As String = Path.GetTempFileName()
+        f.GuardaProyectoDirect_FileOk(New SaveFileDialog With {.FileName = ruta}, New CancelEventArgs)
+        proyectoNuevo()
+        f.AbreProyectoDirect_FileOk(New OpenFileDialog With {.FileName = ruta}, New CancelEventArgs)
 
         CType(f.Controls.Find("Button7", True)(0), Button).PerformClick()
 
+        Assert.Equal(f.project.numero_por_defecto_de_speakers, f.project.numeroDeSpeakers)
+        Assert.Equal(f.project.numero_por_defecto_de_audiencias, f.project.numeroDePlanos)
         Assert.False(CBool(f.project.speaker(1).isOn))
         Assert.Equal(0, f.project.dibujo.numero_de_lineas)
         Assert.Equal("", f.ruta_proyecto_guardado)

@@ -16,8 +16,13 @@ Public Class ReportTests
 
         Dim report As New ReportGenerator()
         report.inicializar(project)
+        ' A logo taken, then Reset logo: the report is written without it.
+        datosReporte.recibeLogoContractor(New Bitmap(30, 20))
+        report.Show()
+        report.Button1.PerformClick()
         report.GetType().GetMethod("_EscribePDF", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(report, {path})
 
+        report.Close()
         Dim reader As New PdfReader(path)
         Assert.Equal(3, reader.NumberOfPages)
         Dim primera As String = Encoding.ASCII.GetString(reader.GetPageContent(1))

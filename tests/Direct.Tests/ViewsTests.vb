@@ -30,19 +30,21 @@ Public Class ViewsTests
         Dim ventana As Form = ventanaPrincipal().OwnedForms.Last()
         Dim respuesta As Respuesta_de_frecuencia = ventana.Controls.OfType(Of Respuesta_de_frecuencia)().Single()
 
-        Dim bmp As Bitmap = respuesta.visor.Image
         Dim colorMic As Integer = Color.FromArgb(p.mic(1).colorR, p.mic(1).colorG, p.mic(1).colorB).ToArgb
-        Dim columnas As Integer = 0
-        For x As Integer = 60 To bmp.Width - 1
-            For y As Integer = 0 To bmp.Height - 31
-                If bmp.GetPixel(x, y).ToArgb = colorMic Then
-                    columnas += 1
-                    Exit For
-                End If
-            Next
-        Next
+        Dim columnas As Func(Of Integer) = Function()
+                                               Dim bmp As Bitmap = respuesta.visor.Image
+                                               Return Enumerable.Range(60, bmp.Width - 60).Count(Function(x) Enumerable.Range(0, bmp.Height - 30).Any(Function(y) bmp.GetPixel(x, y).ToArgb = colorMic))
+                                           End Function
+        Dim conSpeaker As Integer = columnas()
+        ' The speaker's layer switched off: the speaker no longer sounds, at the mic nor in its curve.
+        p.speaker(1).setLayer(2)
+        p.layer(2).setOn(False)
+        Manejador.variacion_en_sistema(False)
+        Dim sinSpeaker As Integer = columnas()
+        p.layer(2).setOn(True)
         ventana.Close()
-        Assert.True(columnas > bmp.Width / 2)
+        Assert.True(conSpeaker > respuesta.visor.Width / 2)
+        Assert.Equal(0, sinSpeaker)
     End Sub
 
     <Fact>
