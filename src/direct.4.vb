@@ -528,6 +528,16 @@ Partial Public Class direct
             FuncionesGlobales.resetBarrasSpl()
             Manejador.texturaReemplazada()
             Controles.adaptarse_a_project(project)
+            ' The rows New adds back, after a project with fewer items, are placed as on opening.
+            For i As Integer = Controles.memoria_de_numero_de_speakers + 1 To project.numeroDeSpeakers
+                ubica_control_speaker_por_numero(i)
+            Next
+            For i As Integer = Controles.memoria_de_numero_de_mics + 1 To project.numeroDeMics
+                ubica_control_mic_por_numero(i)
+            Next
+            For i As Integer = Controles.memoria_de_numero_de_audiencias + 1 To project.numeroDePlanos
+                ubica_control_audiencia_por_numero(i)
+            Next
             Text = Config.version
             proyecto_guardado_boolean = False
             proyectoEnTexto.Length = 0

@@ -124,18 +124,23 @@ Public Class ProjectFileTests
     Public Sub NewClearsTheProject()
         Dim f As direct = ventanaPrincipal()
         llenaProyecto(f.project)
-        ' An open project with fewer speakers and audiences than a new one: New adds their rows.
+        ' A project file with fewer speakers and audiences than a new one: once it is open, New adds their rows.
+        Dim filas() As Integer = {f.project.numeroDeSpeakers, f.project.numeroDePlanos}
         f.project.numeroDeSpeakers = 3
         f.project.numeroDePlanos = 2
         Dim ruta As String = Path.GetTempFileName()
         f.GuardaProyectoDirect_FileOk(New SaveFileDialog With {.FileName = ruta}, New CancelEventArgs)
+        f.project.numeroDeSpeakers = filas(0)
+        f.project.numeroDePlanos = filas(1)
         proyectoNuevo()
         f.AbreProyectoDirect_FileOk(New OpenFileDialog With {.FileName = ruta}, New CancelEventArgs)
 
         CType(f.Controls.Find("Button7", True)(0), Button).PerformClick()
 
         Assert.Equal(f.project.numero_por_defecto_de_speakers, f.project.numeroDeSpeakers)
+        Assert.Same(f.panel_speakers_location, Controles.c_speaker(f.project.numeroDeSpeakers).panelubicacion.Parent)
         Assert.Equal(f.project.numero_por_defecto_de_audiencias, f.project.numeroDePlanos)
+        Assert.Same(f.panel_audiences_location, Controles.c_audiencia(f.project.numeroDePlanos).panel_de_ubicacion.Parent)
         Assert.False(CBool(f.project.speaker(1).isOn))
         Assert.Equal(0, f.project.dibujo.numero_de_lineas)
         Assert.Equal("", f.ruta_proyecto_guardado)
