@@ -129,6 +129,16 @@ Public Class visor_de_respuesta_de_frecuencia
                     acumulador_imag = 0.0
 
                 Next
+                ' The curve stored with the mic's R button, over the same columns and mappings, with
+                ' a thinner pen of the mic's colour.
+                If project.mic(i).flagDebesMostrarFRGrabada Then
+                    Dim lineaGrabada As Pen = New Pen(UnaLinea.Color, 1)
+                    For p_canvas = 0 To Me.Width
+                        o_canvas = vision.absisa(project.mic(i).memoriaCurvaNormal.nivel_en(vision.ordenada_invertida(p_canvas)))
+                        g2d.DrawLine(lineaGrabada, p_canvas - 1, o_canvas_ant, p_canvas, o_canvas)
+                        o_canvas_ant = o_canvas
+                    Next
+                End If
             End If
 
         Next

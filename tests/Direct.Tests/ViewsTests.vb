@@ -48,6 +48,36 @@ Public Class ViewsTests
     End Sub
 
     <Fact>
+    Public Sub RecordedResponseOfTheMicRowShowsUnderTheLiveOneWhileItsBoxIsTicked()
+        Iniciar()
+        Dim ventana As direct = ventanaPrincipal()
+        Dim p As Projecto = proyectoNuevo()
+        p.mic(1).setOn(True)
+        Controles.c_speaker(1).jOn.Checked = True
+        ventana.TabControl1.SelectedTab = ventana.TabPage6
+        Dim fila As Control_Microfono = Controles.c_mic(1)
+        Dim visor As visor_de_respuesta_de_frecuencia = ventana.respuestaInicial.visor
+        Dim colorMic As Integer = Color.FromArgb(p.mic(1).colorR, p.mic(1).colorG, p.mic(1).colorB).ToArgb
+        Dim x As Integer = visor.Width * 3 \ 4
+        Dim enFila As Func(Of Double, Boolean) = Function(nivel) CType(visor.Image, Bitmap).GetPixel(x, CInt(visor.vision.absisa(nivel))).ToArgb = colorMic
+
+        fila.jGrabaMemoria.PerformClick()
+        Controles.c_speaker(1).jGain.Value = 6
+        Dim grabado As Double = p.mic(1).memoriaCurvaNormal.nivel_en(visor.vision.ordenada_invertida(x))
+        Dim vistos() As Boolean = {enFila(grabado), enFila(grabado + 6)}
+        fila.jCheckMuestraFRGrabada.Checked = False
+        Dim oculto As Boolean = enFila(grabado)
+        fila.jCheckMuestraFRGrabada.Checked = True
+        Dim deNuevo As Boolean = enFila(grabado)
+        fila.jCheckMuestraFRGrabada.Checked = False
+        ventana.TabControl1.SelectedTab = ventana.TabPage1
+
+        Assert.Equal({True, True}, vistos)
+        Assert.False(oculto)
+        Assert.True(deNuevo)
+    End Sub
+
+    <Fact>
     Public Sub FrequencyResponseMappingPutsOneKilohertzAndALevelWhereTheAxisSays()
         Dim visor As New visor_de_respuesta_de_frecuencia
         visor.vision.ancho_de_canvas = 500
