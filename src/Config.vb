@@ -216,6 +216,9 @@ Public Class Config
         If servidorDeActualizaciones = "" Then
             Return direccion
         End If
+        ' revisaVersion leaves its two responses open. The code's addresses are two hosts with two
+        ' connections each, so the one server that stands for both gets as many.
+        Net.ServicePointManager.FindServicePoint(New Uri(servidorDeActualizaciones)).ConnectionLimit = 4
         Return servidorDeActualizaciones.TrimEnd("/"c) + New Uri(direccion).PathAndQuery
     End Function
     Public Shared Sub inhabilitarControles()

@@ -38,6 +38,17 @@ Public Class UpdateAndFormsTests
         secreta.Close()
     End Sub
 
+    ''' <summary>Waits up to 10 s for the report that the program sends after its update check, as at its start.</summary>
+    Private Shared Function reporteRecibido(ByVal s As ServidorDeActualizaciones) As String
+        Dim r As New Rastrillo
+        r.enviarDatos("https://product-site.example/extras/")
+        Dim limite As Date = Date.Now.AddSeconds(10)
+        While s.reportesRecibidos().Length = 0 AndAlso Date.Now < limite
+            Threading.Thread.Sleep(50)
+        End While
+        Return s.reportesRecibidos().Single()
+    End Function
+
     <Fact>
     Public Sub UpdateCheckShowsBajarUpdateWithNewsWhenServedVersionDiffers()
         Dim s As ServidorDeActualizaciones = servidor("Direct 9.9.999")
@@ -48,6 +59,7 @@ Public Class UpdateAndFormsTests
             Assert.Contains("New speakers", f.Controls.Find("TextBox1", True)(0).Text)
             Assert.Equal(Config.servidorDeActualizaciones & "/download/", f.Controls.Find("LinkLabel1", True)(0).Text)
             f.Close()
+            Assert.NotEmpty(reporteRecibido(s))
         Finally
             s.detener()
             Config.servidorDeActualizaciones = Global.Direct.My.Settings.servidorDeActualizaciones
@@ -70,13 +82,7 @@ Public Class UpdateAndFormsTests
     Public Sub UsageReportReachesServerWithItsFields()
         Dim s As ServidorDeActualizaciones = servidor(Config.version)
         Try
-            Dim r As New Rastrillo
-            r.enviarDatos("https://product-site.example/extras/")
-            Dim limite As Date = Date.Now.AddSeconds(10)
-            While s.reportesRecibidos().Length = 0 AndAlso Date.Now < limite
-                Threading.Thread.Sleep(50)
-            End While
-            Dim reporte As String = s.reportesRecibidos().Single()
+            Dim reporte As String = reporteRecibido(s)
             Assert.Matches("^key=[^&]+&date=[^&]+&user=" & Text.RegularExpressions.Regex.Escape(Environment.UserName) & "&os=.+ " & Text.RegularExpressions.Regex.Escape(Config.version) & "$", reporte)
         Finally
             s.detener()
