@@ -211,9 +211,9 @@ Public Class Control_Microfono
     Sub calculaYMuestraSumaAcustica()
         Dim project As Projecto = acceso.project
         Dim posicion As Integer = mic.numero_propio
+        project.autorizacionDeCajas()
         ' The microphone is looked up in the project list by numero_propio, not taken from mic
         ' itself.
-        project.autorizacionDeCajas()
         Dim spl As Double = project.calculaSPLPonderado(project.mic(posicion).image.ubicacion, Config.probeTipoDePonderacion)
         ' Math.Round rounds halves to even: 60.5 becomes 60 and 59.5 becomes 60.
         spl = Math.Round(spl)
