@@ -654,7 +654,7 @@ Public Class Projecto
             speaker(n).setGain(0)
             speaker(n).setModelo(Models.speakerModel(1))
 
-            Dim C As New Cross_over(100, 0, 0)
+            Dim C As New Cross_over(100, Cross_over.TYPE_LINKWITZ_RILEY, Cross_over.SLOPE_24dB_OCT)
             Dim desC As Cross_over = speaker(n).get_local_crossover
             desC.setFreq_de_corte(C.getFreq_de_corte)
             desC.setOrden(C.getOrden)

@@ -145,6 +145,9 @@ Public Class ProjectFileTests
         Assert.Equal(0, f.project.dibujo.numero_de_lineas)
         Assert.Equal("", f.ruta_proyecto_guardado)
         Assert.False(f.proyecto_guardado_boolean)
+        ' An untouched New is the project of a fresh start, so closing asks nothing.
+        f.guardaVARIABLE_proyecto_MAIN()
+        Assert.Equal(f.proyecto_nuevo_after_load, f.proyectoEnTexto.ToString)
     End Sub
 
 End Class
