@@ -641,8 +641,8 @@ Public Class CamaraDeVideo
 
         PATO = calculador.rotar_en_y(PATO, valor)
         PATO = calculador.rotar_en_z(PATO, angulo_z)
-        Me.ubicacion.x = Abs(PATO.x + apunta.x) * Sign(Me.ubicacion.x)
-        Me.ubicacion.y = Abs(PATO.y + apunta.y) * Sign(Me.ubicacion.y)
+        Me.ubicacion.x = PATO.x + apunta.x
+        Me.ubicacion.y = PATO.y + apunta.y
 
         Me.ubicacion.z = PATO.z + apunta.z
 
