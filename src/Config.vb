@@ -183,11 +183,14 @@ Public Class Config
             Dim newVersion As String
             Dim request As Net.WebRequest
             request = Net.WebRequest.Create(ftpUrl)
-            stream = request.GetResponse().GetResponseStream
+            Dim response As Net.WebResponse = request.GetResponse()
+            stream = response.GetResponseStream
             reader = New IO.StreamReader(stream)
             newVersion = ""
             actual_line = ""
             newVersion = reader.ReadLine
+            reader.Close()
+            response.Close()
             ' Any difference from version counts, not only a newer one.
             If Not newVersion.Equals(version) Then
                 Dim reader_news As IO.StreamReader
@@ -197,11 +200,14 @@ Public Class Config
                 Dim ftpUrl_news As String = direccionDeServidor("http://www.updates.example/download/news.txt")
                 Dim request_news As Net.WebRequest
                 request_news = Net.WebRequest.Create(ftpUrl_news)
-                stream_news = request_news.GetResponse().GetResponseStream
+                Dim response_news As Net.WebResponse = request_news.GetResponse()
+                stream_news = response_news.GetResponseStream
                 reader_news = New IO.StreamReader(stream_news)
                 news_text = ""
                 actual_line_news = ""
                 news_text = reader_news.ReadToEnd()
+                reader_news.Close()
+                response_news.Close()
                 bajarUpdate.inicializar(newVersion, news_text, ftpUrl.Remove(ftpUrl.LastIndexOf("/") + 1))
                 bajarUpdate.Visible = True
             End If
@@ -216,9 +222,6 @@ Public Class Config
         If servidorDeActualizaciones = "" Then
             Return direccion
         End If
-        ' revisaVersion leaves its two responses open. The code's addresses are two hosts with two
-        ' connections each, so the one server that stands for both gets as many.
-        Net.ServicePointManager.FindServicePoint(New Uri(servidorDeActualizaciones)).ConnectionLimit = 4
         Return servidorDeActualizaciones.TrimEnd("/"c) + New Uri(direccion).PathAndQuery
     End Function
     Public Shared Sub inhabilitarControles()
@@ -254,7 +257,7 @@ Public Class Config
     ''' </summary>
     Public Shared Sub guardarPreferencias()
         My.Settings.unidad_de_medida = unidad_de_medida
-        My.Settings.minimoSplParaBarras = minimoSplParaColores
+        My.Settings.minimoSplParaBarras = minimoSplParaBarras
         My.Settings.Ancho_de_cuadrilatero = Ancho_de_cuadrilatero
         My.Settings.Ancho_de_cuadrilatero_HD = Ancho_de_cuadrilatero_HD
         My.Settings.audienciasColoreadas = audienciasColoreadas
