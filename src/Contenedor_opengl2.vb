@@ -212,13 +212,13 @@ Public Class Contenedor_opengl2
         ComboBox3.Items.Add("Front")
         Dim listadevalores(5) As Double
 
-        ' A slot is listed as unused when x*z*z is zero, that is when its stored x or z is zero,
-        ' whatever its y.
-        listadevalores(1) = CamaraDeVideo.ubicacionMemoria1.x * CamaraDeVideo.ubicacionMemoria1.z * CamaraDeVideo.ubicacionMemoria1.z
-        listadevalores(2) = CamaraDeVideo.ubicacionMemoria2.x * CamaraDeVideo.ubicacionMemoria2.z * CamaraDeVideo.ubicacionMemoria2.z
-        listadevalores(3) = CamaraDeVideo.ubicacionMemoria3.x * CamaraDeVideo.ubicacionMemoria3.z * CamaraDeVideo.ubicacionMemoria3.z
-        listadevalores(4) = CamaraDeVideo.ubicacionMemoria4.x * CamaraDeVideo.ubicacionMemoria4.z * CamaraDeVideo.ubicacionMemoria4.z
-        listadevalores(5) = CamaraDeVideo.ubicacionMemoria5.x * CamaraDeVideo.ubicacionMemoria5.z * CamaraDeVideo.ubicacionMemoria5.z
+        ' A slot is listed as unused when |x|+|y| is zero, that is when its x and y are both zero,
+        ' as loadMemoriaZoom treats it.
+        listadevalores(1) = Math.Abs(CamaraDeVideo.ubicacionMemoria1.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria1.y)
+        listadevalores(2) = Math.Abs(CamaraDeVideo.ubicacionMemoria2.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria2.y)
+        listadevalores(3) = Math.Abs(CamaraDeVideo.ubicacionMemoria3.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria3.y)
+        listadevalores(4) = Math.Abs(CamaraDeVideo.ubicacionMemoria4.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria4.y)
+        listadevalores(5) = Math.Abs(CamaraDeVideo.ubicacionMemoria5.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria5.y)
 
         If listadevalores(1) = 0 Then
             ComboBox3.Items.Add("Not used")
@@ -475,9 +475,10 @@ Public Class Contenedor_opengl2
         FileSaveDialog.FileName = ""
         FileSaveDialog.RestoreDirectory = True
         If FileSaveDialog.ShowDialog = DialogResult.OK Then
-            bmp.Save(FileSaveDialog.FileName)
-            bmp.Dispose()
+            bmp.Save(FileSaveDialog.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
         End If
+        bmp.Dispose()
+        FileSaveDialog.Dispose()
 
     End Sub
 
@@ -497,6 +498,7 @@ Public Class Contenedor_opengl2
         Dim bmp As New Bitmap(size.Width, size.Height)
         Dim g = Graphics.FromImage(bmp)
         g.CopyFromScreen(sourcePoint.X, sourcePoint.Y, 0, 0, size)
+        g.Dispose()
 
         Return bmp
 
