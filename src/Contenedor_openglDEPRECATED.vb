@@ -189,15 +189,15 @@ Public Class Contenedor_openglDEPRECATED
         ComboBox3.Items.Add("Side")
         ComboBox3.Items.Add("Front")
 
-        'se crea un array con el producto de las coordenadas de las variables de memoria
+        'se crea un array con la suma de los valores absolutos de x e y de las variables de memoria
         ReDim sumaMemoria(5)
-        ' A slot is listed as "Not used" when x*z*z is zero, that is when its x or z is zero.
+        ' A slot is listed as "Not used" when |x|+|y| is zero, that is when its x and y are both zero.
         ' Index 0 of the array is unused.
-        sumaMemoria(1) = CamaraDeVideo.ubicacionMemoria1.x * CamaraDeVideo.ubicacionMemoria1.z * CamaraDeVideo.ubicacionMemoria1.z
-        sumaMemoria(2) = CamaraDeVideo.ubicacionMemoria2.x * CamaraDeVideo.ubicacionMemoria2.z * CamaraDeVideo.ubicacionMemoria2.z
-        sumaMemoria(3) = CamaraDeVideo.ubicacionMemoria3.x * CamaraDeVideo.ubicacionMemoria3.z * CamaraDeVideo.ubicacionMemoria3.z
-        sumaMemoria(4) = CamaraDeVideo.ubicacionMemoria4.x * CamaraDeVideo.ubicacionMemoria4.z * CamaraDeVideo.ubicacionMemoria4.z
-        sumaMemoria(5) = CamaraDeVideo.ubicacionMemoria5.x * CamaraDeVideo.ubicacionMemoria5.z * CamaraDeVideo.ubicacionMemoria5.z
+        sumaMemoria(1) = Math.Abs(CamaraDeVideo.ubicacionMemoria1.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria1.y)
+        sumaMemoria(2) = Math.Abs(CamaraDeVideo.ubicacionMemoria2.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria2.y)
+        sumaMemoria(3) = Math.Abs(CamaraDeVideo.ubicacionMemoria3.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria3.y)
+        sumaMemoria(4) = Math.Abs(CamaraDeVideo.ubicacionMemoria4.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria4.y)
+        sumaMemoria(5) = Math.Abs(CamaraDeVideo.ubicacionMemoria5.x) + Math.Abs(CamaraDeVideo.ubicacionMemoria5.y)
 
         If sumaMemoria(1) = 0 Then
             ComboBox3.Items.Add("Not used")
@@ -418,9 +418,10 @@ Public Class Contenedor_openglDEPRECATED
         s.FileName = ""
         s.RestoreDirectory = True
         If s.ShowDialog() = DialogResult.OK Then
-            b.Save(s.FileName)
-            b.Dispose()
+            b.Save(s.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
         End If
+        b.Dispose()
+        s.Dispose()
 
     End Sub
 
@@ -433,6 +434,7 @@ Public Class Contenedor_openglDEPRECATED
         Dim b As Bitmap = soundfield.capturaOpenGl
         datosReporte.recibeImagen(b) 'recibo object porque sino me pide referencia
         b.Dispose()
+        g.Dispose()
 
 
     End Sub
