@@ -218,7 +218,9 @@ Public Class ControlAudiencia
             plano.setAlfa(memoria_audiencia.getAlfa())
             plano.setRotacion(memoria_audiencia.getRotacion())
 
+            plano.actualizar_puntos()
             Me.actualizar()
+            variacion_en_sistema()
         End If
     End Sub
 
