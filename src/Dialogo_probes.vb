@@ -28,7 +28,7 @@ Public Class Dialogo_probes
         Else
             jTipoPonderacion.SelectedIndex = 1
         End If
-        controles_deshabilitados = False
+        controles_deshabilitados = old_val
     End Sub
 
     Private Sub jProbeAudiences_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles jProbeAudiences.CheckedChanged
