@@ -73,21 +73,25 @@ Public Class ModificadorRespuesta
         If saveMyFile.ShowDialog() <> DialogResult.OK Then Return
 
         Dim SW As New System.IO.StreamWriter(saveMyFile.OpenFile)
-        SW.WriteLine(model.getMaxSpl)
-        ' The file holds max SPL, then bands 1 to 31, then the pattern band by band over K 0–36
-        ' and L 0–72: 1 + 31 + 31×37×73 = 83,763 lines.
-        For F= 1 To 31
-            SW.WriteLine(model.reduccion_frecuencia(F))
-        Next
-        For F= 1 To 31
-            For K= 0 To 36
-                For L= 0 To 72
-                    SW.WriteLine(model.patron(F, K, L))
+        Try
+            SW.WriteLine(System.Convert.ToString(model.getMaxSpl, System.Globalization.CultureInfo.InvariantCulture))
+            ' The file holds max SPL, then bands 1 to 31, then the pattern band by band over K 0–36
+            ' and L 0–72: 1 + 31 + 31×37×73 = 83,763 lines, with a dot as the decimal separator,
+            ' as Val reads them back.
+            For F= 1 To 31
+                SW.WriteLine(System.Convert.ToString(model.reduccion_frecuencia(F), System.Globalization.CultureInfo.InvariantCulture))
+            Next
+            For F= 1 To 31
+                For K= 0 To 36
+                    For L= 0 To 72
+                        SW.WriteLine(System.Convert.ToString(model.patron(F, K, L), System.Globalization.CultureInfo.InvariantCulture))
+                    Next
                 Next
             Next
-        Next
-        SW.Close()
-        SW.Dispose()
+        Finally
+            SW.Close()
+            SW.Dispose()
+        End Try
     End Sub
     Private Sub max_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles max.ValueChanged
         ' Skips model updates while actualizarControles is loading values.
