@@ -32,9 +32,10 @@ Public Class Rastrillo
         ' System name, version, service pack and program version travel together in the single
         ' "os" field, separated by spaces.
         Dim post As String = OS_NAME + " " + OS_VERSION + " " + OS_SERVICEPACK + " " + Config.version
-        Dim postData As String = "key=APP_KEY_PLACEHOLDER&date=" + inicio_sesion.ToString + "&user=" + USER_NAME + "&os=" + post
+        Dim postData As String = "key=APP_KEY_PLACEHOLDER&date=" + inicio_sesion.ToString + "&user=" + System.Uri.EscapeDataString(USER_NAME) + "&os=" + System.Uri.EscapeDataString(post)
         Dim byteData() As Byte = System.Text.Encoding.UTF8.GetBytes(postData)
         Dim respuestaServidor As String = ""
+        Dim response As System.Net.WebResponse = Nothing
 
         ' This setting applies to the whole process and affects every later request, not just this
         ' one.
@@ -56,7 +57,7 @@ Public Class Rastrillo
 
             ' Error status codes make GetResponse throw a WebException, so they end as state -1
             ' with an empty result.
-            Dim response As System.Net.WebResponse = conector.GetResponse
+            response = conector.GetResponse
             postStream = response.GetResponseStream
             Dim Leer As New System.IO.StreamReader(postStream)
             respuestaServidor = Leer.ReadToEnd
@@ -67,6 +68,9 @@ Public Class Rastrillo
             estado_de_operacion = 1
         Catch ex As System.Net.WebException
             estado_de_operacion = -1
+            If ex.Response IsNot Nothing Then ex.Response.Close()
+        Finally
+            If response IsNot Nothing Then response.Close()
         End Try
 
         e.Result = respuestaServidor
@@ -77,14 +81,15 @@ Public Class Rastrillo
     ''' </summary>
     Public Sub hiloRastrillo_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles hiloRastrillo.RunWorkerCompleted
         If Not (e.Error Is Nothing) Then
-
+            estado_de_operacion = -1
+            respuesta_de_servidor = ""
         ElseIf e.Cancelled Then
 
+        Else
+            ' This runs on the thread that called RunWorkerAsync when that thread has a
+            ' synchronization context, such as the Forms UI thread.
+            respuesta_de_servidor = e.Result
         End If
-
-        ' This runs on the thread that called RunWorkerAsync when that thread has a
-        ' synchronization context, such as the Forms UI thread.
-        respuesta_de_servidor = e.Result
     End Sub
 
     Private Sub obtenerInformacion()

@@ -83,7 +83,7 @@ Public Class UpdateAndFormsTests
         Dim s As ServidorDeActualizaciones = servidor(Config.version)
         Try
             Dim reporte As String = reporteRecibido(s)
-            Assert.Matches("^key=[^&]+&date=[^&]+&user=" & Text.RegularExpressions.Regex.Escape(Environment.UserName) & "&os=.+ " & Text.RegularExpressions.Regex.Escape(Config.version) & "$", reporte)
+            Assert.Matches("^key=[^&]+&date=[^&]+&user=" & Text.RegularExpressions.Regex.Escape(Uri.EscapeDataString(Environment.UserName)) & "&os=.+%20" & Text.RegularExpressions.Regex.Escape(Uri.EscapeDataString(Config.version)) & "$", reporte)
         Finally
             s.detener()
             Config.servidorDeActualizaciones = Global.Direct.My.Settings.servidorDeActualizaciones
