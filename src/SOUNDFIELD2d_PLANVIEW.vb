@@ -388,6 +388,7 @@ Public Class SoundField2d_planview
 
         Dim rectlock As New Rectangle(0, 0, Me.Width, Me.Height)
         bitmapData = bm.LockBits(rectlock, ImageLockMode.[ReadWrite], PixelFormat.Format24bppRgb)
+        byteArray = New Byte(bitmapData.Stride * Me.Height - 1) {}
         ' The whole image is read first so that pixels not written below go back unchanged. With
         ' resolucion 5 that is every pixel but the top-left one of each cell.
         Marshal.Copy(bitmapData.Scan0, byteArray, 0, byteArray.Length)
@@ -493,10 +494,10 @@ Public Class SoundField2d_planview
 
                 Dim clr As System.Drawing.Color
                 clr = colorToUse
-                ' Rows come from x and columns from y here, and each pixel takes three bytes. With
-                ' Width 100, row 2 and column 3 land at byte 609, written in B, G, R order as
-                ' Format24bppRgb stores them.
-                Dim pos As Integer = (x * (Me.Width) * 3) + (y * 3)
+                ' Rows come from x and columns from y here, each row is Stride bytes long and each
+                ' pixel takes three bytes. With Width 100 (Stride 300), row 2 and column 3 land at
+                ' byte 609, written in B, G, R order as Format24bppRgb stores them.
+                Dim pos As Integer = (x * bitmapData.Stride) + (y * 3)
                 byteArray(pos) = clr.B
                 byteArray(pos + 1) = clr.G
                 byteArray(pos + 2) = clr.R
@@ -588,6 +589,9 @@ Public Class SoundField2d_planview
 
         g2d.DrawString("( " & xx & ", " & yy & " , 0.0 )", fuente_, Brushes.Black, posicion, 5)
         g2d.DrawString("( " & x2 & ", " & y2 & " , 0.0 )", fuente_, Brushes.Black, posicion, 15)
+        fuente_.Dispose()
+        pen.Dispose()
+        g2d.Dispose()
     End Sub
 
     Sub RESIZE()
@@ -803,8 +807,11 @@ Public Class SoundField2d_planview
         g2d = dibuja_speakers(g2d, acabamos_de_generar)
 
         g2d = dibuja_microfonos(g2d, acabamos_de_generar)
+        g2d.Dispose()
 
+        Dim imagen_anterior As Image = Me.Image
         Me.Image = bmp
+        If imagen_anterior IsNot Nothing Then imagen_anterior.Dispose()
 
     End Sub
 
