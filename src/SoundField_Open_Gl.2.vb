@@ -365,12 +365,13 @@ Partial Public Class SoundField_Open_Gl
 
         vector_director = y_superior - y_inferior
 
-        ' Ray and floor intersection in GL space, where Y is up: x = x0 - y0*dx/dy. For example,
+        ' Ray and floor intersection in GL space, where Y is up: x = x0 - (y0 - h)*dx/dy, with h the
+        ' floor height. For example, with h = 0,
         ' near point (2, 10, 0) and direction (1, -5, 0) give x = 2 - 10*1/(-5) = 4. A horizontal
         ' ray makes dy zero and the result not finite, so it is stored only after the downward
         ' check below.
-        x_del_planador_en_el_piso = y_inferior.X - ((y_inferior.Y * vector_director.X) / vector_director.Y)
-        z_del_planador_en_el_piso = y_inferior.Z - ((y_inferior.Y * vector_director.Z) / vector_director.Y)
+        x_del_planador_en_el_piso = y_inferior.X - (((y_inferior.Y - datosModoPuntoPiso.altura) * vector_director.X) / vector_director.Y)
+        z_del_planador_en_el_piso = y_inferior.Z - (((y_inferior.Y - datosModoPuntoPiso.altura) * vector_director.Z) / vector_director.Y)
 
         y_del_plano_piso = datosModoPuntoPiso.altura
 
