@@ -10,7 +10,7 @@ Partial Public Class SoundField_Open_Gl
     ''' in red, coordinates, the distance from the remembered point, and key hints.
     ''' </summary>
     Private Sub dibuja_MODO_SELECCIONA_PUNTO_EN_PISO()
-        dibujaElNombreDelModo(datosModoPuntoPiso.numeroDePuntosClickeados)
+        dibujaElNombreDelModo("Mode: Select point on floor")
 
         Dim punto_lejano As New Vector3d
         Dim punto_cercano As New Vector3d
@@ -24,10 +24,10 @@ Partial Public Class SoundField_Open_Gl
 
         Dim x, y As Single
         ' The two unprojected points give the view ray; these two lines solve where that ray
-        ' crosses GL height 0. If vector_de_vision.Y is 0 (looking level) the division has no
+        ' crosses GL height altura. If vector_de_vision.Y is 0 (looking level) the division has no
         ' finite result, so everything drawn from x and y sits behind the check below.
-        x = punto_lejano.X - punto_lejano.Y * vector_de_vision.X / vector_de_vision.Y
-        y = punto_lejano.Z - punto_lejano.Y * vector_de_vision.Z / vector_de_vision.Y
+        x = punto_lejano.X - (punto_lejano.Y - datosModoPuntoPiso.altura) * vector_de_vision.X / vector_de_vision.Y
+        y = punto_lejano.Z - (punto_lejano.Y - datosModoPuntoPiso.altura) * vector_de_vision.Z / vector_de_vision.Y
 
         Dim altura As Double
         altura = datosModoPuntoPiso.altura
@@ -37,8 +37,6 @@ Partial Public Class SoundField_Open_Gl
         ' GL depth runs opposite to model y, and GL height is model z. For example, model (2, 3,
         ' 1) is drawn at GL (2, 1, -3), which is why vertices below use (x, altura, y).
         punto_actual.y = -y
-        ' x and y come from the GL height-0 crossing whatever altura is. altura only becomes the
-        ' stored z and the height the cross is drawn at.
         punto_actual.z = altura
         ' Only draws, and only updates pCandidato, when the ray points downward and the camera is
         ' above both its target and zero. Otherwise the overlay is skipped and pCandidato keeps
