@@ -139,9 +139,11 @@ Partial Public Class SoundField_Open_Gl
                 Dim M As Integer
                 Dim N As Integer
 
-                ' ReDim sets every cell of this plane's grid to 0. pinta_spl_en_audiencias reads
-                ' colour indices from this same grid.
-                ReDim cuadriculas(N_plano)(Malla.numero_de_x, Malla.numero_de_y)
+                ' The grid is allocated only when absent, so colour indices already stored for
+                ' pinta_spl_en_audiencias, which reads this same grid, are kept.
+                If cuadriculas(N_plano) Is Nothing Then
+                    ReDim cuadriculas(N_plano)(Malla.numero_de_x, Malla.numero_de_y)
+                End If
 
 
                 Dim tengo_linea_de_vista As Boolean
