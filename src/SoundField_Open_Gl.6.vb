@@ -81,6 +81,7 @@ Partial Public Class SoundField_Open_Gl
         GL.Translate(10, 10, 0)
         myFont.Print("Conversion (" + scrCoords.X.ToString + " , " + scrCoords.Y.ToString + ")")
         QFont.End()
+        myFont.Dispose()
 
         GL.PopMatrix()
         GL.Disable(EnableCap.Texture2D)
@@ -169,6 +170,8 @@ Partial Public Class SoundField_Open_Gl
         GL.Translate(scrCoords.X, scrCoords.Y, 0)
         myFont.Print(texto)
         QFont.End()
+        myFont.Dispose()
+        myfont_.Dispose()
 
         GL.PopMatrix()
         GL.Disable(EnableCap.Texture2D)
@@ -190,7 +193,7 @@ Partial Public Class SoundField_Open_Gl
         Dim i As Integer
 
         GL.LineWidth(1)
-        GL.Begin(PrimitiveType.LineLoop)
+        GL.Begin(PrimitiveType.Lines)
         ' Row i takes colour index i and is drawn i px up from the bottom edge, 20 px wide. Index
         ' 0 is at the bottom.
         For i = 0 To Height
@@ -234,6 +237,8 @@ Partial Public Class SoundField_Open_Gl
         GL.Disable(EnableCap.Texture2D)
         GL.PopMatrix()
         QFont.End()
+        myFont.Dispose()
+        myfont_.Dispose()
 
         If texturaCargadaLocalmente Then
             cargar_textura_de_file(project.textura.texturePath)

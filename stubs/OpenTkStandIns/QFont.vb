@@ -28,6 +28,11 @@ Namespace QuickFont
             fuente = font
         End Sub
 
+        Public Sub Dispose()
+            fuente.Dispose()
+            coleccion.Dispose()
+        End Sub
+
         ''' <summary>Size of the text in pixels.</summary>
         Public Function Measure(ByVal text As String) As SizeF
             Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp)
