@@ -701,7 +701,7 @@ Partial Public Class SoundField_Open_Gl
         GL.End()
 
         Dim miColor = System.Drawing.Color.FromArgb(r, g, b)
-        fontFloat.Options.Colour = coloresUI.textoEnPantalla3d
+        fontFloat.Options.Colour = miColor
 
         QuickFont.QFont.Begin()
         GL.Translate(CType(x, Single), CType(y, Single), 0)
@@ -717,6 +717,8 @@ Partial Public Class SoundField_Open_Gl
         GL.MatrixMode(MatrixMode.Modelview) ' Put us back into the Modelview Matrix
         QFont.End()
         GL.Enable(EnableCap.Blend)
+        fontFloat.Dispose()
+        myFont.Dispose()
 
         If texturaCargadaLocalmente Then cargar_textura_de_file(project.textura.texturePath)
 
