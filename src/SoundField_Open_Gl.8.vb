@@ -60,6 +60,8 @@ Partial Public Class SoundField_Open_Gl
 		GL.MatrixMode(MatrixMode.Modelview)
 
 		QuickFont.QFont.End()
+		qFont.Dispose()
+		fuente1.Dispose()
 
 		GL.Enable(EnableCap.Blend)
 
@@ -126,6 +128,8 @@ Partial Public Class SoundField_Open_Gl
 			qFont.Print(datosParaTextoEnLote.texto(i))
 			QuickFont.QFont.End()
 		Next
+		qFont.Dispose()
+		fuente1.Dispose()
 
 		GL.Disable(EnableCap.Texture2D)
 		GL.DepthMask(True)
