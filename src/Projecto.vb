@@ -833,9 +833,9 @@ Public Class Projecto
             FR = 10 ^ (FR / 10)
             If tipoDePonderacion = Constantes.ANCHO_BANDA_PONDERACION_A Then
                 ' Only this constant applies weighting; any other value gives the plain power sum
-                ' of the nine bands. The factor scales the band's power term, and at 1 kHz it is
-                ' 1, which leaves that band unchanged.
-                FR *= A_weighted(n)
+                ' of the nine bands. The factor is an amplitude, so its square scales the band's
+                ' power term, and at 1 kHz it is 1, which leaves that band unchanged.
+                FR *= A_weighted(n) ^ 2
             End If
             amplitudes += FR
         Next

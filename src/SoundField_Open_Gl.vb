@@ -84,7 +84,7 @@ Partial Public Class SoundField_Open_Gl
                 ' The file is decoded once per control, then the flag stops reloading on every
                 ' paint.
                 If texturaCargadaLocalmente = False Then
-                    cargar_textura_de_file(project.textura.texturePath)
+                    project.textura.id_textura = cargar_textura_de_file(project.textura.texturePath)
                     texturaCargadaLocalmente = True
                 End If
 
@@ -102,7 +102,7 @@ Partial Public Class SoundField_Open_Gl
                 BlendingFactorDest.OneMinusSrcAlpha)
 
                 GL.Color3(Color.White)
-                GL.BindTexture(TextureTarget.ProxyTexture2D, project.textura.id_textura)
+                GL.BindTexture(TextureTarget.Texture2D, project.textura.id_textura)
                 ' Corners p(1) to p(4) map to texture corners (0,0), (0,1), (1,1), (1,0) in that
                 ' order. Reordering the points rotates or mirrors the image. Index 0 is never
                 ' used.
@@ -115,7 +115,7 @@ Partial Public Class SoundField_Open_Gl
                 GL.TexCoord2(1.0, 1.0) : GL.Vertex3(rotada1(3).x, rotada1(3).y, rotada1(3).z)
                 GL.TexCoord2(1.0, 0.0) : GL.Vertex3(rotada1(4).x, rotada1(4).y, rotada1(4).z)
                 GL.End()
-                GL.BindTexture(TextureTarget.ProxyTexture2D, 0)
+                GL.BindTexture(TextureTarget.Texture2D, 0)
                 GL.Disable(EnableCap.Texture2D)
 
             Else
@@ -131,8 +131,9 @@ Partial Public Class SoundField_Open_Gl
     Private Sub lanzaOpenFile_textura()
         Dim filename As String = "C:\Users\usuario\Documents\Visual Studio 2010\Projects\añadir textura\aislando3opengl\87UWVJq.jpg"
         Dim openFileDialog As OpenFileDialog = New OpenFileDialog()
-        ' If the dialog is cancelled, the preset filename is loaded.
-        If (openFileDialog.ShowDialog = Windows.Forms.DialogResult.OK) Then filename = openFileDialog.FileName
+        ' If the dialog is cancelled, nothing is loaded.
+        If (openFileDialog.ShowDialog <> Windows.Forms.DialogResult.OK) Then Exit Sub
+        filename = openFileDialog.FileName
 
         project.textura.id_textura = cargar_textura_de_file(filename)
         ' A texture id of 0 leaves texturaIsCargada unchanged.
@@ -436,9 +437,9 @@ Partial Public Class SoundField_Open_Gl
         For i As Integer = 1 To project.numeroDeMics
             If project.mic(i).autorizado = True Then
                 Dim spl As Double = calculaSPLPonderado(project.mic(i).image.ubicacion, Config.probeTipoDePonderacion)
+                If spl < 20 Then spl = 0
                 Dim salida As String = "" & System.Math.Round(spl)
 
-                If spl < 20 Then spl = 0
                 salida = salida + " dB"
                 project.mic(i).puntoParaIndicador2d = puntoEquivalente2dEnPantalla(project.mic(i).image.ubicacion)
                 ' The label is drawn immediately, offset 5 px right and down from the projected
@@ -504,10 +505,10 @@ Partial Public Class SoundField_Open_Gl
             ' 10*log10(2e9) is about 93.0 dB.
             rawSpl = 10 ^ (SPL / 10)
             If tipoDePonderacion = Constantes.ANCHO_BANDA_PONDERACION_A Then
-                ' The factor applies only under A weighting; any other tipoDePonderacion gives a
-                ' plain unweighted sum. A 90 dB band at 31 Hz times 0.0107 is 1.07e7, which adds
-                ' about 70.3 dB of power.
-                rawSpl = rawSpl * pesosDeFacto(i)
+                ' The squared factor applies only under A weighting; any other tipoDePonderacion gives a
+                ' plain unweighted sum. A 90 dB band at 31 Hz times 0.0107 squared is about 1.14e5, which adds
+                ' about 50.6 dB of power.
+                rawSpl = rawSpl * pesosDeFacto(i) ^ 2
             End If
             suma += rawSpl
         Next
@@ -555,7 +556,7 @@ Partial Public Class SoundField_Open_Gl
             SPL = project.calculaSplLentoPara_R_F(p, pesos(i), False)
             rawSpl = 10 ^ (SPL / 10)
             If tipoDePonderacion = Constantes.ANCHO_BANDA_PONDERACION_A Then
-                rawSpl = rawSpl * pesosDeFacto(i)
+                rawSpl = rawSpl * pesosDeFacto(i) ^ 2
             End If
             suma += rawSpl
         Next

@@ -233,5 +233,13 @@ Public Class JobsMenusTests
 
         Assert.True(enMics)
         Assert.Equal(Constantes.ANCHO_BANDA_PONDERACION_A, ponderacion)
+        ' The A-weighted level is the power sum of the nine octave bands, each shifted by its A weight in dB.
+        Dim p As Projecto = proyectoNuevo()
+        p.speaker(1).setOn(True)
+        p.autorizacionDeCajas()
+        Dim bandas As Double() = {31, 63, 125, 250, 500, 1000, 2000, 4000, 8000}
+        Dim pesosA As Double() = {-39.4, -26.2, -16.1, -8.6, -3.2, 0, 1.2, 1.0, -1.1}
+        Dim potencia As Double = Enumerable.Range(0, 9).Sum(Function(i) 10 ^ ((CDbl(p.calculaSplLentoPara_R_F(p.mic(1).image.ubicacion, bandas(i), False)) + pesosA(i)) / 10))
+        Assert.InRange(CDbl(p.calculaSPLPonderado(p.mic(1).image.ubicacion, ponderacion)) - 10 * Math.Log10(potencia), -0.05, 0.05)
     End Sub
 End Class
