@@ -56,21 +56,25 @@ Public Class SoundField_dibujador
         punto_ojo.x = X
         punto_ojo.y = Y
         punto_ojo.z = Z
+        camara.setUbicacionXYZ(X, Y, Z)
         Me.Refresh()
     End Sub
 
     Sub setCamX(ByVal valor As Double)
         punto_ojo.x = valor
+        camara.setUbicacionXYZ(valor, camara.getUbicacion.y, camara.getUbicacion.z)
         Me.Refresh()
     End Sub
 
     Sub setCamY(ByVal valor As Double)
         punto_ojo.y = valor
+        camara.setUbicacionXYZ(camara.getUbicacion.x, valor, camara.getUbicacion.z)
         Me.Refresh()
     End Sub
 
     Sub setCamZ(ByVal valor As Double)
         punto_ojo.z = valor
+        camara.setUbicacionXYZ(camara.getUbicacion.x, camara.getUbicacion.y, valor)
         Me.Refresh()
     End Sub
 
@@ -468,7 +472,7 @@ Public Class SoundField_dibujador
                         For ll As Integer = 1 To 4 Step 1
                             cuadrilatero.p(ll).x = planito.cuadrilatero(k, l).p(ll).x
                             cuadrilatero.p(ll).y = planito.cuadrilatero(k, l).p(ll).z
-                            cuadrilatero.p(ll).z = planito.cuadrilatero(k, l).p(ll).y
+                            cuadrilatero.p(ll).z = -planito.cuadrilatero(k, l).p(ll).y
 
                             GL.Vertex3(cuadrilatero.p(ll).x, cuadrilatero.p(ll).y, cuadrilatero.p(ll).z)
                         Next
@@ -869,6 +873,7 @@ Public Class SoundField_dibujador
         GL.PopMatrix()
         ' Leaves 2D texturing off for whatever is drawn after the text.
         GL.Disable(EnableCap.Texture2D)
+        font_audiencia.Dispose()
     End Sub
 
     ''' <summary>
@@ -911,6 +916,7 @@ Public Class SoundField_dibujador
         QFont.End()
         GL.PopMatrix()
         GL.Disable(EnableCap.Texture2D)
+        font_audiencia.Dispose()
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
