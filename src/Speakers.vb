@@ -137,6 +137,7 @@ Imports System.Drawing.Imaging
         Me.forma.setRotacion_x(helper.forma.getRotacion_x)
         Me.forma.setRotacion_y(helper.forma.getRotacion_y)
         Me.forma.setRotacion_z(helper.forma.getRotacion_z)
+        Me.forma.actualizar_puntos()
         Me.setGain(helper.getGain)
         Me.setDelay(helper.getDelay)
         Me.set_crossover_On(helper.getCrossoverIsOn)
