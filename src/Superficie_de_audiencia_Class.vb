@@ -258,13 +258,13 @@
             p(i).z = p(i).z + ubicacion.z
         Next
 
-        p_de_vertice_arriba.x = p_de_vertice_arriba.x + ubicacion.x
-        p_de_vertice_arriba.y = p_de_vertice_arriba.y + ubicacion.y
-        p_de_vertice_arriba.z = p_de_vertice_arriba.z + ubicacion.z
+        p_de_vertice_arriba.x = vertice_arriba.x + ubicacion.x
+        p_de_vertice_arriba.y = vertice_arriba.y + ubicacion.y
+        p_de_vertice_arriba.z = vertice_arriba.z + ubicacion.z
 
-        p_de_vertice_abajo.x = p_de_vertice_abajo.x + ubicacion.x
-        p_de_vertice_abajo.y = p_de_vertice_abajo.y + ubicacion.y
-        p_de_vertice_abajo.z = p_de_vertice_abajo.z + ubicacion.z
+        p_de_vertice_abajo.x = vertice_abajo.x + ubicacion.x
+        p_de_vertice_abajo.y = vertice_abajo.y + ubicacion.y
+        p_de_vertice_abajo.z = vertice_abajo.z + ubicacion.z
 
         A = vector_normal.y
         B = vector_normal.x
