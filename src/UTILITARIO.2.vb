@@ -20,7 +20,7 @@ Partial Public Class UTILITARIO
         final = Constantes.get_numero_de_frecuencia_iso(16000)
 
         Dim savefile1 As New SaveFileDialog()
-        savefile1.ShowDialog()
+        If savefile1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         Dim _stream As New System.IO.StreamWriter(savefile1.OpenFile)
 
@@ -333,7 +333,7 @@ Partial Public Class UTILITARIO
 
         Dim savefile1 As New SaveFileDialog()
 
-        savefile1.ShowDialog()
+        If savefile1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         Dim _stream As New System.IO.StreamWriter(savefile1.OpenFile)
 
@@ -537,7 +537,7 @@ Partial Public Class UTILITARIO
         Dim vertical(37) As Double
         Dim horizontal(19) As Double
 
-        savefile1.ShowDialog()
+        If savefile1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim _stream As New System.IO.StreamWriter(savefile1.OpenFile)
 
 
@@ -587,7 +587,7 @@ Partial Public Class UTILITARIO
 
         Dim savefile1 As New SaveFileDialog()
 
-        savefile1.ShowDialog()
+        If savefile1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         Dim _stream As New System.IO.StreamWriter(savefile1.OpenFile)
 
@@ -616,7 +616,7 @@ Partial Public Class UTILITARIO
     ByVal e As System.EventArgs) Handles Button14.Click
         Dim savefile1 As New SaveFileDialog()
 
-        savefile1.ShowDialog()
+        If savefile1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         Dim _stream As New System.IO.StreamWriter(savefile1.OpenFile)
 
