@@ -5,7 +5,7 @@ Partial Public Class UTILITARIO
 
     Private Sub Button20_Click(sender As System.Object, e As System.EventArgs) Handles Button20.Click
         Dim ofd As New OpenFileDialog
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim reader As New StreamReader(ofd.OpenFile)
         With acceso.project
             For i = 1 To 20
@@ -17,7 +17,7 @@ Partial Public Class UTILITARIO
                 .speaker(i).forma.setUbicacion_Z(Val(reader.ReadLine))
                 .speaker(i).forma.setRotacion_z(Val(reader.ReadLine))
                 ' Rotation Y is negated, like Y.
-                .speaker(i).forma.setRotacion_y(Val(-reader.ReadLine))
+                .speaker(i).forma.setRotacion_y(-Val(reader.ReadLine))
                 ' actualizar_puntos runs after all the setters, so the points are built from the
                 ' new values.
                 .speaker(i).forma.actualizar_puntos()
@@ -37,6 +37,7 @@ Partial Public Class UTILITARIO
                 .plano(i).actualizar_puntos()
             Next i
         End With
+        reader.Close()
         ' Runs once, after all 40 objects have been placed.
         Controles.actualiza_controles()
         Manejador.variacion_en_sistema(False)
@@ -47,7 +48,7 @@ Partial Public Class UTILITARIO
         Dim enter As String = Chr(13) & Chr(10)
 
         Dim ofd As New OpenFileDialog
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim reader As New StreamReader(ofd.OpenFile)
         For r = 1 To 31
             For f = 0 To 36
@@ -77,7 +78,7 @@ Partial Public Class UTILITARIO
         Next r
         'cargamos la curva a 10 grados hacia abajo
         ofd = New OpenFileDialog
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim reader2 As New StreamReader(ofd.OpenFile)
 
         For r = 1 To 31
@@ -141,21 +142,21 @@ Partial Public Class UTILITARIO
         Dim enter As String = Chr(13) & Chr(10)
 
         Dim oldf As New SaveFileDialog
-        oldf.ShowDialog()
+        If oldf.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim escribidor As New StreamWriter(oldf.OpenFile)
         ' The layout matches what Button23 reads. The first line goes into setMaxSpl and the next
         ' 31 into reduccion_frecuencia. Then come 31 × 37 × 73 = 83,731 pattern values, for 83,763
         ' lines in total. Here the first line is always 130 and the 31 values are patron(r, 0, 0).
         escribidor.WriteLine(130)
         For r = 1 To 31
-            escribidor.WriteLine(modelo.patron(r, 0, 0))
+            escribidor.WriteLine(System.Convert.ToString(modelo.patron(r, 0, 0), System.Globalization.CultureInfo.InvariantCulture))
         Next r
 
         For r = 1 To 31
             For f = 0 To 36
 
                 For c = 0 To 72
-                    escribidor.WriteLine(modelo.patron(r, f, c))
+                    escribidor.WriteLine(System.Convert.ToString(modelo.patron(r, f, c), System.Globalization.CultureInfo.InvariantCulture))
                 Next c
 
             Next f
@@ -166,7 +167,7 @@ Partial Public Class UTILITARIO
 
     Private Sub Button23_Click(sender As System.Object, e As System.EventArgs) Handles Button23.Click
         Dim ofd As New OpenFileDialog
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim reader As New StreamReader(ofd.OpenFile)
         Dim i As Integer
         i = 1
@@ -185,6 +186,7 @@ Partial Public Class UTILITARIO
                 Next c
             Next f
         Next r
+        reader.Close()
     End Sub
 
     Private Sub Button24_Click(sender As System.Object, e As System.EventArgs) Handles Button24.Click
@@ -197,7 +199,7 @@ Partial Public Class UTILITARIO
         salidor.DefaultExt = "txt"
         salidor.FileName = m.getName & "_3_0"
 
-        salidor.ShowDialog()
+        If salidor.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim writer As New StreamWriter(salidor.OpenFile)
         ' The header order is fixed: signature, date, name, radiator type, max SPL, weight, power
         ' rating, info URL, price. The tagged sections follow.
@@ -266,7 +268,7 @@ Partial Public Class UTILITARIO
         ' nombre only sets the default file name. The geometry always comes from speaker(1).
         salidor.FileName = nombre
 
-        salidor.ShowDialog()
+        If salidor.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim writer As New StreamWriter(salidor.OpenFile)
 
         Dim m As Model
