@@ -14,7 +14,7 @@ Partial Public Class UTILITARIO
         ' Each record in this format is six coordinate lines followed by a layer name. The count
         ' written after "LINEAS" must equal the number of records that follow.
         savefile.DefaultExt = "danleyskp"
-        savefile.ShowDialog()
+        If savefile.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         Dim sw As New System.IO.StreamWriter(savefile.OpenFile)
         Dim numero_de_lineas As Integer = 0
@@ -138,7 +138,7 @@ Partial Public Class UTILITARIO
         Dim savefile As New SaveFileDialog
         savefile.AddExtension = True
         savefile.DefaultExt = "dxf"
-        savefile.ShowDialog()
+        If savefile.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim sw As New System.IO.StreamWriter(savefile.OpenFile)
         ' The preamble comes from the inicioDxf box. It must leave a section open, because only
         ' ENDSEC and EOF are written after the lines.
@@ -362,7 +362,7 @@ Partial Public Class UTILITARIO
         open_file.Title = "Open CLF2 File"
         open_file.RestoreDirectory = True
         open_file.FileName = ""
-        open_file.ShowDialog()
+        If open_file.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         ' This local modelo hides the form field. Button38's second copy target is not changed by
         ' the import.
         Dim modelo As New Model("a")
@@ -511,6 +511,7 @@ Partial Public Class UTILITARIO
                 Next
             Next
         Next
+        rd.Close()
 
         For horizontaal As Integer = 1 To 30
             For vertikaal As Integer = 72 To 72
