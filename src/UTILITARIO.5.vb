@@ -75,12 +75,12 @@ Partial Public Class UTILITARIO
 
         ident &= "speakerModel[nn].figura.numeroDeLineas = " & dibujo.numeroDeLineas & ";" & cr
         For i = 1 To dibujo.numeroDeLineas
-            ' CStr and & format Double values with the current culture. Under a comma decimal
-            ' separator, the emitted script text contains commas.
-            ident &= "speakerModel[nn].figura.linea[" & CStr(i) & "].p1.x = " & CStr(dibujo.linea(i).vertice1.x) & ";" & cr
-            ident &= "speakerModel[nn].figura.linea[" & CStr(i) & "].p1.y = " & CStr(dibujo.linea(i).vertice1.y) & ";" & cr
-            ident &= "speakerModel[nn].figura.linea[" & CStr(i) & "].p2.x = " & CStr(dibujo.linea(i).vertice2.x) & ";" & cr
-            ident &= "speakerModel[nn].figura.linea[" & CStr(i) & "].p2.y = " & CStr(dibujo.linea(i).vertice2.y) & ";" & cr
+            ' The vertex coordinates are formatted with the invariant culture, so the emitted
+            ' script text always uses a dot as the decimal separator.
+            ident &= "speakerModel[nn].figura.linea[" & CStr(i) & "].p1.x = " & dibujo.linea(i).vertice1.x.ToString(System.Globalization.CultureInfo.InvariantCulture) & ";" & cr
+            ident &= "speakerModel[nn].figura.linea[" & CStr(i) & "].p1.y = " & dibujo.linea(i).vertice1.y.ToString(System.Globalization.CultureInfo.InvariantCulture) & ";" & cr
+            ident &= "speakerModel[nn].figura.linea[" & CStr(i) & "].p2.x = " & dibujo.linea(i).vertice2.x.ToString(System.Globalization.CultureInfo.InvariantCulture) & ";" & cr
+            ident &= "speakerModel[nn].figura.linea[" & CStr(i) & "].p2.y = " & dibujo.linea(i).vertice2.y.ToString(System.Globalization.CultureInfo.InvariantCulture) & ";" & cr
 
         Next
 
@@ -181,44 +181,47 @@ Partial Public Class UTILITARIO
         End If
         modelo = acceso.project.speaker(1).getModel
         objReader = New StreamWriter(saveFileDialog1.OpenFile())
-        objReader.WriteLine("JALMETO_301")
-        objReader.WriteLine("maxSpl")
-        objReader.WriteLine(modelo.getMaxSpl)
-        objReader.WriteLine("freqResp")
-        For i = 1 To 31
-            objReader.WriteLine(modelo.reduccion_frecuencia(i))
-        Next
-        objReader.WriteLine("polars")
-        For i = 1 To 31
-            For j = 0 To 36
-                For k = 0 To 72
-                    objReader.WriteLine(modelo.patron(i, j, k))
+        Try
+            objReader.WriteLine("JALMETO_301")
+            objReader.WriteLine("maxSpl")
+            objReader.WriteLine(modelo.getMaxSpl)
+            objReader.WriteLine("freqResp")
+            For i = 1 To 31
+                objReader.WriteLine(modelo.reduccion_frecuencia(i))
+            Next
+            objReader.WriteLine("polars")
+            For i = 1 To 31
+                For j = 0 To 36
+                    For k = 0 To 72
+                        objReader.WriteLine(modelo.patron(i, j, k))
+                    Next
                 Next
             Next
-        Next
-        objReader.WriteLine("Wireframe")
-        objReader.WriteLine("Lines")
-        objReader.WriteLine(modelo.forma.dibujo.numeroDeLineas)
-        For i = 1 To modelo.forma.dibujo.numeroDeLineas
-            objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice1.x)
-            objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice1.y)
-            objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice1.z)
+            objReader.WriteLine("Wireframe")
+            objReader.WriteLine("Lines")
+            objReader.WriteLine(modelo.forma.dibujo.numeroDeLineas)
+            For i = 1 To modelo.forma.dibujo.numeroDeLineas
+                objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice1.x)
+                objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice1.y)
+                objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice1.z)
 
-            objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice2.x)
-            objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice2.y)
-            objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice2.z)
-        Next
-        objReader.WriteLine("Triangles")
-        objReader.WriteLine(modelo.forma.dibujo.numeroDeTriangulos)
-        For j = 1 To modelo.forma.dibujo.numeroDeTriangulos
-            For k = 1 To 3
-                objReader.WriteLine(modelo.forma.dibujo.tr(j).p(k).x)
-                objReader.WriteLine(modelo.forma.dibujo.tr(j).p(k).y)
-                objReader.WriteLine(modelo.forma.dibujo.tr(j).p(k).z)
+                objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice2.x)
+                objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice2.y)
+                objReader.WriteLine(modelo.forma.dibujo.linea(i).vertice2.z)
             Next
-        Next
-        objReader.WriteLine("EndOfFile")
-        objReader.Close()
+            objReader.WriteLine("Triangles")
+            objReader.WriteLine(modelo.forma.dibujo.numeroDeTriangulos)
+            For j = 1 To modelo.forma.dibujo.numeroDeTriangulos
+                For k = 1 To 3
+                    objReader.WriteLine(modelo.forma.dibujo.tr(j).p(k).x)
+                    objReader.WriteLine(modelo.forma.dibujo.tr(j).p(k).y)
+                    objReader.WriteLine(modelo.forma.dibujo.tr(j).p(k).z)
+                Next
+            Next
+            objReader.WriteLine("EndOfFile")
+        Finally
+            objReader.Close()
+        End Try
     End Sub
     Private Sub Button51_Click(sender As Object, e As EventArgs) Handles Button51.Click
         Dim nombres As String = ""
@@ -267,6 +270,7 @@ Partial Public Class UTILITARIO
             Catch ex As IOException
                 ' En caso de que haya un error al leer el archivo
                 Console.WriteLine("Error al leer el archivo: " & ex.Message)
+                Return
             End Try
         Else
             Return
