@@ -43,7 +43,7 @@ Partial Public Class UTILITARIO
         Dim coma As String = Chr(13) + Chr(10)
         Dim cad As String
         Dim y As Double
-        ddfd.ShowDialog()
+        If ddfd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         path = New System.IO.StreamReader(ddfd.OpenFile)
         Dim numero_de_caras As Integer
 
@@ -88,6 +88,9 @@ Partial Public Class UTILITARIO
             path.ReadLine()
             path.ReadLine()
         Next
+
+        path.Close()
+        path.Dispose()
 
         Dim x As Double
 
@@ -149,7 +152,7 @@ Partial Public Class UTILITARIO
             cad = cad + coma + coma + coma + coma + coma + coma + coma
         Next
         Dim guarda As New System.Windows.Forms.SaveFileDialog
-        guarda.ShowDialog()
+        If guarda.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         graba = New System.IO.StreamWriter(guarda.OpenFile())
         graba.Write(cad)
         graba.Close()
@@ -278,7 +281,11 @@ Partial Public Class UTILITARIO
             End If
         Next
 
+        my_pen.Dispose()
+        my_grafico.Dispose()
+        Dim imagenAnterior As Image = PictureBox1.Image
         PictureBox1.Image = my_bitmap
+        If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
     End Sub
 
     Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown2.ValueChanged
@@ -357,8 +364,9 @@ Partial Public Class UTILITARIO
 
         ' Math.Round rounds halves to even, so 12.5 gives 2 and 17.5 gives 4. With an ancho of 90
         ' there are 18 divisions and a slope of -1/3 per angle index, reaching -6 at index 18. Any
-        ' ancho below 2.5 rounds to 0, and the slope becomes negative infinity.
+        ' ancho below 2.5 rounds to 0, and then nothing is changed.
         divisioneshorizontales = Math.Round(ancho / 5)
+        If divisioneshorizontales = 0 Then Exit Sub
 
         pendientehorizontal = -6 / divisioneshorizontales
 
@@ -369,9 +377,10 @@ Partial Public Class UTILITARIO
         Next
 
 
-        ' Same rule as the horizontal slope. An alto below 2.5 gives 0 divisions and a slope of
-        ' negative infinity.
+        ' Same rule as the horizontal slope. An alto below 2.5 gives 0 divisions, and then nothing
+        ' is changed.
         divisionesverticales = Math.Round(alto / 5)
+        If divisionesverticales = 0 Then Exit Sub
         pendientevertical = -6 / divisionesverticales
 
         For n = 1 To 31
@@ -431,7 +440,7 @@ Partial Public Class UTILITARIO
         Dim caja As Wireframe
 
         midato = New System.Windows.Forms.SaveFileDialog
-        midato.ShowDialog()
+        If midato.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         graba = New System.IO.StreamWriter(midato.OpenFile())
 
         modelo = My.Forms.direct.project.speaker(1).getModel
@@ -504,7 +513,7 @@ Partial Public Class UTILITARIO
         Dim midato As System.Windows.Forms.SaveFileDialog
         Dim graba As System.IO.StreamWriter
         midato = New System.Windows.Forms.SaveFileDialog
-        midato.ShowDialog()
+        If midato.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         graba = New System.IO.StreamWriter(midato.OpenFile())
 
         ' File layout: 1, 31, the 83731 pattern values, "True", the sensitivity and "True". Then
