@@ -255,9 +255,9 @@ Imports System.Drawing.Imaging
         forma.p_vector_laser.y = modelo.forma.vector_laser.y
         forma.p_vector_laser.z = modelo.forma.vector_laser.z
 
-        forma.p_radiante.x = modelo.forma.vertice_radiante.x
-        forma.p_radiante.y = modelo.forma.vertice_radiante.y
-        forma.p_radiante.z = modelo.forma.vertice_radiante.z
+        forma.vertice_radiante.x = modelo.forma.vertice_radiante.x
+        forma.vertice_radiante.y = modelo.forma.vertice_radiante.y
+        forma.vertice_radiante.z = modelo.forma.vertice_radiante.z
 
         'ahora copio los valores de cada cara
         forma.dibujo.numeroDeLineas = modelo.forma.dibujo.numeroDeLineas

@@ -186,6 +186,7 @@ Imports System.Math
         pEscuadraY = Calculador.rotar_en_z(Calculador.rotar_en_y(Calculador.rotar_en_x(verticeEscuadraY, Me.rotacion_x), Me.rotacion_y), Me.rotacion_z)
         pEscuadraZ = Calculador.rotar_en_z(Calculador.rotar_en_y(Calculador.rotar_en_x(verticeEscuadraZ, Me.rotacion_x), Me.rotacion_y), Me.rotacion_z)
 
+        p_radiante = Calculador.rotar_en_z(Calculador.rotar_en_y(Calculador.rotar_en_x(vertice_radiante, Me.rotacion_x), Me.rotacion_y), Me.rotacion_z)
         p_radiante.x = p_radiante.x + ubicacion.x
         p_radiante.y = p_radiante.y + ubicacion.y
         p_radiante.z = p_radiante.z + ubicacion.z
