@@ -52,9 +52,6 @@ Public Class curva_de_respuesta
         If f = dato(numero_de_frecuencias).frecuencia Then
             Return dato(numero_de_frecuencias).nivel
         End If
-        If f = 20 Then
-            Return 10.0F
-        End If
 
         If f < dato(0).frecuencia Or f > dato(numero_de_frecuencias).frecuencia Then
             Return (-100)
