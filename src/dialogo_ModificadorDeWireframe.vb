@@ -192,9 +192,10 @@ Public Class dialogo_ModificadorDeWireframe
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If jMeasured.Value <= 0 Then Exit Sub
         ' The scale that makes a measured length match the required one, e.g. required 5 and
-        ' measured 2 give 2.5. The guard above excludes division by zero and negative scales. The
-        ' result must fall within jEscala's range of 0.01 to 1000, or setting Value throws.
+        ' measured 2 give 2.5. The guard above excludes division by zero and negative scales. A
+        ' result outside jEscala's range of 0.01 to 1000 is not applied.
         Dim escala As Double = jRequired.Value / jMeasured.Value
+        If escala < jEscala.Minimum Or escala > jEscala.Maximum Then Exit Sub
         jEscala.Value = escala
     End Sub
 
