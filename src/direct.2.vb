@@ -98,14 +98,17 @@ Partial Public Class direct
         ' any other count opens nothing.
         If (args.Length = 2) Then
             Dim sr As StreamReader = New StreamReader(args(1))
-            ' The first line is read here as the version, and the reader is passed on already past
-            ' it.
-            Dim version As String = sr.ReadLine
-            abreProyectoDirect_DecideVersion(version, sr, args(1))
-            ' Closed only after abreProyectoDirect_DecideVersion returns, because that call reads
-            ' from this same reader.
-            sr.Close()
-            sr.Dispose()
+            Try
+                ' The first line is read here as the version, and the reader is passed on already past
+                ' it.
+                Dim version As String = sr.ReadLine
+                abreProyectoDirect_DecideVersion(version, sr, args(1))
+            Finally
+                ' Closed only after abreProyectoDirect_DecideVersion returns, because that call reads
+                ' from this same reader.
+                sr.Close()
+                sr.Dispose()
+            End Try
 
         End If
         Manejadores.Manejador.variacion_en_sistema(False)
