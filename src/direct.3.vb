@@ -313,7 +313,7 @@ Partial Public Class direct
         If project.textura.texturaIsCargada Then
 
             project.textura.textureFileName = lector.ReadLine()
-            project.textura.texturePath = ruta.Replace(System.IO.Path.GetFileName(ruta), "") & project.textura.textureFileName
+            project.textura.texturePath = ruta.Substring(0, ruta.Length - System.IO.Path.GetFileName(ruta).Length) & project.textura.textureFileName
 
             If System.IO.File.Exists(project.textura.texturePath) Then
 
@@ -321,6 +321,7 @@ Partial Public Class direct
 
                 project.textura.anchoBitmap = texturaHelper.Width
                 project.textura.largoBitmap = texturaHelper.Height
+                texturaHelper.Dispose()
 
                 project.textura.ubicacion.x = Val(lector.ReadLine)
                 project.textura.ubicacion.y = Val(lector.ReadLine)
