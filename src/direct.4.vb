@@ -318,13 +318,14 @@ Partial Public Class direct
 
         If project.textura.texturaIsCargada Then
             project.textura.textureFileName = lector.ReadLine
-            project.textura.texturePath = ruta.Replace(Path.GetFileName(ruta), "") + project.textura.textureFileName
+            project.textura.texturePath = Path.Combine(Path.GetDirectoryName(ruta), project.textura.textureFileName)
 
             If System.IO.File.Exists(project.textura.texturePath) Then
                 Dim bm_texture As New System.Drawing.Bitmap(project.textura.texturePath)
 
                 project.textura.anchoBitmap = bm_texture.Width
                 project.textura.largoBitmap = bm_texture.Height
+                bm_texture.Dispose()
 
                 project.textura.ubicacion.x = Val(lector.ReadLine)
                 project.textura.ubicacion.y = Val(lector.ReadLine)
@@ -503,7 +504,7 @@ Partial Public Class direct
                     writer2.Close()
                     writer2.Dispose()
                 Else                                    'si es la primera vez que se va a guardar el proyecto abre una ventana dialogo de escritura para que se busque el sitio donde guardarlo.
-                    GuardaProyectoDirect.ShowDialog()
+                    If GuardaProyectoDirect.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return (False)
                 End If
                 Return (True)
             Case "No"
@@ -650,7 +651,7 @@ Partial Public Class direct
                     GuardaProyectoDirect.Title = "Save a Direct project"    'pone titulo a la ventana
                     GuardaProyectoDirect.FileName = ""
                     GuardaProyectoDirect.RestoreDirectory = True
-                    GuardaProyectoDirect.ShowDialog()
+                    If GuardaProyectoDirect.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then e.Cancel = True
                 End If
 
             Case "No"

@@ -229,9 +229,17 @@ Public Class JobsWordsAndFilesTests
             f.Close()
             f.Close()
         End Using
-        RemoveHandler f.FormClosing, guarda
         ' The second close asks again: the change is still not saved.
         Assert.Equal({"Direct: Yes No Cancel", "Direct: Yes No Cancel"}, preguntas)
+        Assert.True(cancelado)
+        ' A project never saved: Yes opens the save dialog, and cancelling it keeps the window too.
+        f.proyecto_guardado_boolean = False
+        cancelado = False
+        Using contestador As Timer = contesta("Yes", preguntas)
+            f.Close()
+        End Using
+        RemoveHandler f.FormClosing, guarda
+        Assert.StartsWith("Save a Direct project", preguntas.Last)
         Assert.True(cancelado)
         Assert.False(f.IsDisposed)
     End Sub
