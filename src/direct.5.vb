@@ -221,6 +221,7 @@ Partial Public Class direct
 
             project.textura.anchoBitmap = bitmap1.Width
             project.textura.largoBitmap = bitmap1.Height
+            bitmap1.Dispose()
 
             project.textura.actualizarPuntos()
             project.textura.textureFileName = Path.GetFileName(strFileName)
@@ -492,6 +493,7 @@ Partial Public Class direct
                 actualiza_controles()
                 variacion_en_sistema(False)
             End If
+            myStreamReader.Close()
         End If
 
     End Sub
