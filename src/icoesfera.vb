@@ -64,7 +64,7 @@ Public Class icoesfera
 
     End Sub
     Sub asignaInicialesATriangulos(ByVal n As Integer, ByVal v1 As Integer, ByVal v2 As Integer, ByVal v3 As Integer)
-        triangulo(n).setV1V2V3(pIniciales(v1), pIniciales(v2), pIniciales(v3))
+        triangulo(n).setV1V2V3(pIniciales(v1 + 1), pIniciales(v2 + 1), pIniciales(v3 + 1))
     End Sub
     ''' <summary>
     ''' Fills the arrays when the form loads, before anything else uses them.
