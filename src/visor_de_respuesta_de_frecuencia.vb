@@ -75,6 +75,7 @@ Public Class visor_de_respuesta_de_frecuencia
         For i = 1 To project.numeroDeMics
 
             If project.mic(i).estado = True Then
+                o_canvas_ant = 0
                 ' Each pixel column is one frequency, mapped through ordenada_invertida, so the
                 ' curve has one point per column.
                 For p_canvas = 0 To Me.Width
@@ -148,6 +149,7 @@ Public Class visor_de_respuesta_de_frecuencia
 
 
     Sub dibuja_respuesta()
+        If Me.Width <= 0 OrElse Me.Height <= 0 Then Exit Sub
         ' The mappings in vision depend on the canvas size, so the size is updated before anything
         ' is drawn.
         vision.ancho_de_canvas = Me.Width
@@ -165,9 +167,12 @@ Public Class visor_de_respuesta_de_frecuencia
         ' top of them.
         g = genera_respuesta(g)
         g = dibuja_rejillas(g)
+        Dim anterior As Image = Me.Image
         Me.Image = bmp
+        If anterior IsNot Nothing Then anterior.Dispose()
 
         bmp = Nothing
+        g.Dispose()
         g = Nothing
 
     End Sub
@@ -213,6 +218,11 @@ Public Class visor_de_respuesta_de_frecuencia
         For i As Integer = 50 To vision.ancho_de_canvas Step 50
             g2d.DrawLine(GridPen, i, vision.alto_de_canvas - 30, i, 0)
         Next
+
+        GridPen.Dispose()
+        GridFont.Dispose()
+        disp.Dispose()
+        sf.Dispose()
 
         Return g2d
 
@@ -309,6 +319,7 @@ Public Class visor_de_respuesta_de_frecuencia
 
         spl += Sqrt((acumulador_imag) ^ 2 + (acumulador_real) ^ 2)
         spl = 20 * Math.Log10(spl)
+        If spl < 1 Then spl = 0
 
         Return spl
     End Function
