@@ -465,59 +465,10 @@ Partial Public Class SoundField_Open_Gl
         Me.fase_activada = f_backup
     End Sub
     Public Function calculaSPLPonderado(ByVal p As punto3d, ByVal tipoDePonderacion As Integer)
-        Dim pesos As Double()
-        ReDim pesos(8)
-        Dim pesosDeFacto() As Double
-        Dim pesosLenght As Double = 8.0
-
-        Dim SPL As Double
-        Dim rawSpl As Double
-        Dim results As Double = 0.0
-        Dim suma As Double = 0.0
-
-        pesos(0) = 31
-        pesos(1) = 63
-        pesos(2) = 125
-        pesos(3) = 250
-        pesos(4) = 500
-        pesos(5) = 1000
-        pesos(6) = 2000
-        pesos(7) = 4000
-        pesos(8) = 8000
-
-
-        ReDim pesosDeFacto(8)
-        pesosDeFacto(0) = (0.0107)
-        pesosDeFacto(1) = (0.048977)
-        pesosDeFacto(2) = (0.156675)
-        pesosDeFacto(3) = (0.37153)
-        pesosDeFacto(4) = (0.69183)
-        pesosDeFacto(5) = (1.0)
-        pesosDeFacto(6) = (1.1481)
-        pesosDeFacto(7) = (1.122)
-        pesosDeFacto(8) = (0.881)
-
-        ' Nine octave bands, 31 Hz to 8000 Hz. pesos and pesosDeFacto are matched by index, so
-        ' both arrays must keep the same order and length.
-        For i = 0 To 8
-            SPL = project.calculaSplLentoPara_R_F(p, pesos(i), False)
-            ' Levels are summed as power, not in dB. Two bands at 90 dB give 1e9 + 1e9 = 2e9, and
-            ' 10*log10(2e9) is about 93.0 dB.
-            rawSpl = 10 ^ (SPL / 10)
-            If tipoDePonderacion = Constantes.ANCHO_BANDA_PONDERACION_A Then
-                ' The squared factor applies only under A weighting; any other tipoDePonderacion gives a
-                ' plain unweighted sum. A 90 dB band at 31 Hz times 0.0107 squared is about 1.14e5, which adds
-                ' about 50.6 dB of power.
-                rawSpl = rawSpl * pesosDeFacto(i) ^ 2
-            End If
-            suma += rawSpl
-        Next
-
-        results = 10 * Math.Log10(suma)
-        Return results
+        Return project.calculaSPLPonderado(p, tipoDePonderacion)
     End Function
     ''' <summary>
-    ''' The body matches calculaSPLPonderado line for line.
+    ''' The same sum as Projecto.calculaSPLPonderado, which calculaSPLPonderado calls.
     ''' </summary>
     Public Function calculaSPLPonderado_respaldo(ByVal p As punto3d, ByVal tipoDePonderacion As Integer)
         Dim pesos As Double()
