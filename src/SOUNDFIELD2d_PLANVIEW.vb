@@ -380,7 +380,7 @@ Public Class SoundField2d_planview
     Function genera_simulacion_conlockbits(ByVal g2d As Graphics, hd As Boolean)
 
         Dim bitmapData As BitmapData = Nothing
-        Dim byteArray As Byte() = New Byte(Me.Height * Me.Width * 3 - 1) {}
+        Dim byteArray As Byte()
         ' Me.Image must already hold a Bitmap at least as large as the control, or LockBits fails.
         Dim bitMap As Bitmap = Me.Image
 
