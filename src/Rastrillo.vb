@@ -64,7 +64,6 @@ Public Class Rastrillo
             Leer.Close()
 
             postStream.Close()
-            response.Close()
             estado_de_operacion = 1
         Catch ex As System.Net.WebException
             estado_de_operacion = -1
