@@ -129,7 +129,7 @@ Partial Public Class SoundField_Open_Gl
     '*************************************************************
     '*************************************************************
     Private Sub lanzaOpenFile_textura()
-        Dim filename As String = "C:\Users\usuario\Documents\Visual Studio 2010\Projects\añadir textura\aislando3opengl\87UWVJq.jpg"
+        Dim filename As String
         Dim openFileDialog As OpenFileDialog = New OpenFileDialog()
         ' If the dialog is cancelled, nothing is loaded.
         If (openFileDialog.ShowDialog <> Windows.Forms.DialogResult.OK) Then Exit Sub
