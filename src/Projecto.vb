@@ -33,7 +33,7 @@ Public Class Projecto
     Public mic(verdadero_maximo_de_mics) As Microfono
     Public layer(verdadero_maximo_de_layers) As Layer_
     Public numeroDeSpeakersCopiados As Integer = 0
-    Public idDeSpeakerCopiado(50) As Integer
+    Public idDeSpeakerCopiado(verdadero_maximo_de_speakers) As Integer
 
     ''' <summary>
     ''' Shared fields are common to every Projecto and are not part of the serialized project.
@@ -235,8 +235,8 @@ Public Class Projecto
         Dim n As Integer
         Dim c As Integer = 0
         For n = 1 To numeroDeSpeakers
-            ' Up to 50 selected speakers fit in idDeSpeakerCopiado. With nothing selected, the
-            ' count is not reset, so the previous copy list stays in effect.
+            ' idDeSpeakerCopiado has a slot for every speaker. With nothing selected, the count is
+            ' not reset, so the previous copy list stays in effect.
             If speaker(n).isSelected Then
                 c += 1
                 numeroDeSpeakersCopiados = c
@@ -371,7 +371,9 @@ Public Class Projecto
     Public Sub setNumero_maximo_de_speaker(ByVal n As Integer)
         numeroDeSpeakers = n
         ' Slots 1..n are replaced with new speakers, so their settings are lost. Slots above n
-        ' keep their old objects. n must not exceed 300.
+        ' keep their old objects. n must not exceed 300. The copy list named the old slots, so it
+        ' is cleared, as projectRESET does.
+        numeroDeSpeakersCopiados = 0
         Speakers.numero_de_speakers_creados = 0
         For j = 1 To n
             speaker(j) = New Speakers(j)

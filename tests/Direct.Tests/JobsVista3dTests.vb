@@ -220,6 +220,37 @@ Public Class JobsVista3dTests
     End Sub
 
     <Fact>
+    Public Sub SelectedSpeakersCopyThenPasteAroundAClickedPoint()
+        Dim c As Contenedor_opengl2 = Vista()
+        Dim f As Global.Direct.direct = ventanaPrincipal()
+        ' Sixty speakers on a grid around the origin, more than a 50-slot copy list holds.
+        Dim ruta As String = Path.GetTempFileName()
+        File.WriteAllLines(ruta, {"60"}.Concat(Enumerable.Range(0, 60).SelectMany(Function(i) {"Jalmeto SH60", CStr(i \ 6 - 4.5), CStr(i Mod 6 - 2.5), "0"})))
+        f.importaListaDDT(ruta)
+        Controles.setSelectedControlSpeakers(11, False)
+        Controles.setSelectedControlSpeakers(70, True)
+        Tecla(c, Keys.S)
+        Tecla(c, Keys.C)
+        Tecla(c, Keys.Escape)
+        Tecla(c, Keys.P)
+        Clic(c, Punto(20, 0, 0))
+        Tecla(c, Keys.V)
+        Dim p As Projecto = f.project
+        Dim copias = Enumerable.Range(1, p.numeroDeSpeakers).Where(Function(i) p.speaker(i).isSelected).ToList()
+        Assert.Equal(60, copias.Count)
+        Assert.Equal(20.0, copias.Average(Function(i) CDbl(p.speaker(i).forma.getUbicacionX)), 0)
+        ' A project opened afterwards has other speakers in those slots, so nothing is left to paste.
+        f.GuardaProyectoDirect_FileOk(New SaveFileDialog With {.FileName = ruta}, New System.ComponentModel.CancelEventArgs)
+        f.AbreProyectoDirect_FileOk(New OpenFileDialog With {.FileName = ruta}, New System.ComponentModel.CancelEventArgs)
+        Dim abiertos As Integer = p.numeroDeSpeakers
+        Clic(c, Punto(30, 0, 0))
+        Tecla(c, Keys.V)
+        Tecla(c, Keys.Escape)
+        Tecla(c, Keys.Escape)
+        Assert.Equal(abiertos, p.numeroDeSpeakers)
+    End Sub
+
+    <Fact>
     Public Sub MoveOriginToTheSelectedPointShiftsTheSpeakers()
         Dim c As Contenedor_opengl2 = Vista()
         c.SelectPointOnTheFloorToolStripMenuItem.PerformClick()
