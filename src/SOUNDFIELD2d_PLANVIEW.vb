@@ -389,8 +389,7 @@ Public Class SoundField2d_planview
         Dim rectlock As New Rectangle(0, 0, Me.Width, Me.Height)
         bitmapData = bm.LockBits(rectlock, ImageLockMode.[ReadWrite], PixelFormat.Format24bppRgb)
         byteArray = New Byte(bitmapData.Stride * Me.Height - 1) {}
-        ' The whole image is read first so that pixels not written below go back unchanged. With
-        ' resolucion 5 that is every pixel but the top-left one of each cell.
+        ' The whole image is read first so that pixels not written below go back unchanged.
         Marshal.Copy(bitmapData.Scan0, byteArray, 0, byteArray.Length)
 
 
@@ -496,11 +495,16 @@ Public Class SoundField2d_planview
                 clr = colorToUse
                 ' Rows come from x and columns from y here, each row is Stride bytes long and each
                 ' pixel takes three bytes. With Width 100 (Stride 300), row 2 and column 3 land at
-                ' byte 609, written in B, G, R order as Format24bppRgb stores them.
-                Dim pos As Integer = (x * bitmapData.Stride) + (y * 3)
-                byteArray(pos) = clr.B
-                byteArray(pos + 1) = clr.G
-                byteArray(pos + 2) = clr.R
+                ' byte 609, written in B, G, R order as Format24bppRgb stores them. Every pixel of
+                ' the cell takes its colour; cells at the edges are cut at the bitmap.
+                For fila As Integer = x To Math.Min(x + resolucion, Me.Height) - 1
+                    For columna As Integer = y To Math.Min(y + resolucion, Me.Width) - 1
+                        Dim pos As Integer = (fila * bitmapData.Stride) + (columna * 3)
+                        byteArray(pos) = clr.B
+                        byteArray(pos + 1) = clr.G
+                        byteArray(pos + 2) = clr.R
+                    Next
+                Next
             Next
         Next
 

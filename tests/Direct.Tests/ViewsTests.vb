@@ -91,6 +91,23 @@ Public Class ViewsTests
     End Sub
 
     <Fact>
+    Public Sub PlanViewFillsEachCellOfTheMapWithOneColour()
+        Iniciar()
+        proyectoNuevo().speaker(1).setOn(True)
+        GetType(Global.Direct.direct).GetMethod("crea_new_2d_plan", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ventanaPrincipal(), Nothing)
+        Dim v As SoundField2d_planview = Manejador.soundField2d_plan(Manejador.numero_de_soundField2d_plan)
+        v.DIBUJA_EL_MUNDO(False, False)
+        Using g As Graphics = Graphics.FromImage(New Bitmap(v.Width, v.Height))
+            v.genera_simulacion_conlockbits(g, False)
+        End Using
+        Dim mapa As Bitmap = v.Image
+        v.FindForm().Close()
+        ' The 5-pixel cell from (10, 10) to (14, 14) takes the colour of its centre throughout.
+        Assert.Equal(mapa.GetPixel(12, 12), mapa.GetPixel(10, 10))
+        Assert.Equal(mapa.GetPixel(12, 12), mapa.GetPixel(14, 14))
+    End Sub
+
+    <Fact>
     Public Sub SplBarRepaintsWithTheChangedRange()
         Iniciar()
         Dim b As New BarraSpl
