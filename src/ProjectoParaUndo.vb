@@ -1,8 +1,9 @@
 Public Class ProjectoParaUndo
 
-    Public numeroMaximoDeSpeakers As Integer = 200
+    Public numeroMaximoDeSpeakers As Integer = 300
     ''' <summary>
-    ''' Array sizes come from the maximum fields when the object is built, giving indices 0 to 200.
+    ''' Array sizes come from the maximum fields when the object is built, giving indices 0 to the
+    ''' project's maxima (300 speakers, 50 mics, 200 planes).
     ''' Index 0 is never filled, and changing a maximum later does not resize its array.
     ''' </summary>
     Public speaker(numeroMaximoDeSpeakers) As Speakers

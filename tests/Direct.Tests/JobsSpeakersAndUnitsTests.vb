@@ -233,6 +233,18 @@ Public Class JobsSpeakersAndUnitsTests
         Assert.Equal(3D, Controles.c_speaker(n).jGain.Value)
         ventana.UndoToolStripMenuItem.PerformClick()
         Assert.Equal(0.0, CDbl(project.speaker(n).getGain))
+        ' A project holds up to 300 speakers, and the history keeps them all: a file of 201 opens.
+        For i As Integer = n + 1 To 201
+            project.speaker(i) = New Speakers(i)
+        Next
+        project.numeroDeSpeakers = 201
+        Dim ruta As String = IO.Path.GetTempFileName()
+        ventana.GuardaProyectoDirect_FileOk(New SaveFileDialog With {.FileName = ruta}, New System.ComponentModel.CancelEventArgs)
+        project.numeroDeSpeakers = n
+        ventana.AbreProyectoDirect_FileOk(New OpenFileDialog With {.FileName = ruta}, New System.ComponentModel.CancelEventArgs)
+        Controles.c_speaker(201).jGain.Value = 2
+        ventana.UndoToolStripMenuItem.PerformClick()
+        Assert.Equal(0.0, CDbl(project.speaker(201).getGain))
     End Sub
 
     <Fact>
